@@ -1,0 +1,57 @@
+Partial Class frmParlayMaker
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuParlaySize10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuParlaySize11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuParlaySize12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCountLinkedPlaysAs As ToolStripMenuItem
+    Friend WithEvents mnuCountLinkedPlaysAs1 As ToolStripMenuItem
+    Friend WithEvents mnuCountLinkedPlaysAs2 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents mnuAllowSideTotalMix As ToolStripMenuItem
+    Friend WithEvents mnuCorrectBetSize As ToolStripMenuItem
+    Friend WithEvents mnuTicketPrint As ToolStripMenuItem
+    Friend WithEvents mnuResetprint As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents mnuMaxPayout As ToolStripMenuItem
+    Friend WithEvents mnuPrint100Max As ToolStripMenuItem
+    Friend WithEvents mnuPrint300Max As ToolStripMenuItem
+    Friend WithEvents mnuPrint600Max As ToolStripMenuItem
+    Friend WithEvents mnuPrint999Max As ToolStripMenuItem
+    Friend WithEvents mnuPrint2000Max As ToolStripMenuItem
+    Friend WithEvents mnuPrint3000Max As ToolStripMenuItem
+    Friend WithEvents mnuPrintNoMax As ToolStripMenuItem
+    Friend WithEvents mnuSkipFirstLine As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents mnuPrintRandom As ToolStripMenuItem
+    Friend WithEvents mnuTools As ToolStripMenuItem
+    Friend WithEvents mnuDownloadOdds As ToolStripMenuItem
+    Friend WithEvents mnuOptions As ToolStripMenuItem
+    Friend WithEvents mnuDownloadOddsOnStart As ToolStripMenuItem
+    Friend WithEvents mnuAutoDownloadOdds As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents mnuAutoFillPayouts As ToolStripMenuItem
+    Friend WithEvents mnuAutoFillWinProbs As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContentsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents IndexToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents mnuProlinePlayer As ToolStripMenuItem
+    Friend WithEvents mnuWebSupport As ToolStripMenuItem
+    Friend WithEvents mnuBugReport As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents mnuRegister As ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents mnuWhatsNew As ToolStripMenuItem
+    Friend WithEvents mnuAbout As ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox1 As ToolStripTextBox
+    Friend WithEvents txtBankroll As ToolStripTextBox
+    Friend WithEvents ToolStripTextBox2 As ToolStripTextBox
+    Friend WithEvents txtBankrollAdjust As ToolStripTextBox
+    Friend WithEvents timerFlashStatusPanel As Timer
+    Friend WithEvents timerAutoOddsUpdate As Timer
+    Friend WithEvents TabControl As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+End Class
