@@ -18,6 +18,7 @@ Module MainPage
     Public TrialText As String
     Public DataVersion As String = "V160"
     Public IxvoToDirectory As String
+    Public ProlinePlayerDirectory As String
 
     Public ProlinePayoutOdds As New PayoutOddsClass
     Public LLECollection As New LleCollectionClass
@@ -80,6 +81,7 @@ Module MainPage
 
         IxvoToDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments _
                                  & "\IxvoTo\"
+        ProlinePlayerDirectory = IxvoToDirectory
 
         If My.Computer.FileSystem.DirectoryExists(IxvoToDirectory) = False Then _
             My.Computer.FileSystem.CreateDirectory(IxvoToDirectory)

@@ -14,10 +14,10 @@ Public Class MyTime
     ''' returns at once.
     ''' </summary>
     Public Shared Sub Pause(ByVal Seconds As Integer)
-        Dim StartTime As Single = Timer
+        Dim StartTime As Single = Microsoft.VisualBasic.Timer
         ' Timer counts seconds since midnight. The second test ends the wait when it wraps to 0,
         ' which would otherwise hang the loop.
-        Do While Timer < StartTime + Seconds AndAlso Timer >= StartTime
+        Do While Microsoft.VisualBasic.Timer < StartTime + Seconds AndAlso Microsoft.VisualBasic.Timer >= StartTime
             Application.DoEvents()
         Loop
     End Sub

@@ -89,7 +89,7 @@ Public Class ParlayItem
         ' The counts grow before the checks below. A rejected pick leaves them raised, but the
         ' item is then invalid.
         PlayItemsCount += 1
-        Count += BetItem.Games.Count
+        Count += BetItem.Games.Length
 
         '' added when first doing the Atlantic Parlays product
         '' see the note for the procedure below, named colParlayItems
@@ -597,7 +597,7 @@ Public Class ParlayItem
     ReadOnly Property Payout_AsString() As String
         Get
             If Payout > 0 Then
-                Return SFormat(Payout, "###0.00")
+                Return MyRoutines.SFormat(Payout, "###0.00")
             Else
                 ' A blank is returned in place of a missing price.
                 Return Space(7)
@@ -607,7 +607,7 @@ Public Class ParlayItem
     ReadOnly Property PayoutAverage_AsString() As String
         Get
             If PayoutAverage > 0 Then
-                Return SFormat(PayoutAverage, "###0.00")
+                Return MyRoutines.SFormat(PayoutAverage, "###0.00")
             Else
                 Return Space(7)
             End If
@@ -618,7 +618,7 @@ Public Class ParlayItem
         Get
             If WinProb > 0 Then
                 ' Shown as a percentage, e.g. 0.3612 becomes 36.12.
-                Return SFormat(WinProb * 100, "##0.00")
+                Return MyRoutines.SFormat(WinProb * 100, "##0.00")
             Else
                 Return Space(6)
             End If
@@ -634,7 +634,7 @@ Public Class ParlayItem
     ReadOnly Property Edge_AsString() As String
         Get
             If WinProb > 0 AndAlso Payout > 0 Then
-                Return SFormat(Edge, "+##0") & "%"
+                Return MyRoutines.SFormat(Edge, "+##0") & "%"
             Else
                 Return Space(5)
             End If

@@ -225,7 +225,7 @@ Public Class ParlaysCollection
         For Each MyParlay In Me
             ' BetSizeAdjust scales each parlay before the global factor and cap are applied; the
             ' cap only ever scales down.
-            MyParlay.BetSizeExact = KellyBetSizeFromWinExpect(MyParlay.Edge, MyParlay.PayoutAverage, CInt(Bankroll)) * MyParlay.BetSizeAdjust
+            MyParlay.BetSizeExact = MyRoutines.KellyBetSizeFromWinExpect(MyParlay.Edge, MyParlay.PayoutAverage, CInt(Bankroll)) * MyParlay.BetSizeAdjust
             iTotalWagersMade += MyParlay.BetSizeExact
         Next
 
@@ -261,7 +261,7 @@ Public Class ParlaysCollection
 
         iTotalWagersMade = 0
         For Each MyParlay In Me
-            MyParlay.BetSizeExact = KellyBetSizeFromWinExpect(MyParlay.Edge, MyParlay.PayoutAverage, CInt(Bankroll)) * MyParlay.BetSizeAdjust
+            MyParlay.BetSizeExact = MyRoutines.KellyBetSizeFromWinExpect(MyParlay.Edge, MyParlay.PayoutAverage, CInt(Bankroll)) * MyParlay.BetSizeAdjust
             iTotalWagersMade += MyParlay.BetSizeExact
         Next
         ' Also avoids dividing by a zero total when the factor is computed below.
@@ -756,11 +756,11 @@ Public Class ParlaysCollection
             ' The key check also prevents the KeyedCollection from throwing on a duplicate key at
             ' Add.
             If Me.Contains(NewParlay.Key) Then Continue Do   'Not new, already exists.
-            If MyParent.MyLleList.Item(NewParlay.Key) Then Continue Do  'Parlay is in the List of LateLateEntry Parlays
+            If MyParent.MyLleList(NewParlay.Key) Then Continue Do  'Parlay is in the List of LateLateEntry Parlays
             If Not NewParlay.ContainsKey AndAlso Not bCheckEntire Then Continue Do
             If MyParent.FourTiesmax Then
                 ' InstrCount counts every "T" in the description, not just tie picks.
-                If InstrCount(NewParlay.Description, "T") > 4 Then
+                If MyRoutines.InstrCount(NewParlay.Description, "T") > 4 Then
                     Continue Do '5+ Ties not allowed
                 End If
             End If
@@ -830,7 +830,7 @@ Public Class ParlaysCollection
 
             If Not NewParlay.IsValid Then Continue Do
             If Me.Contains(NewParlay.Key) Then Continue Do   'Not new, already exists.
-            If MyParent.MyLleList.Item(NewParlay.Key) Then Continue Do  'Parlay is in the List of LateLateEntry Parlays
+            If MyParent.MyLleList(NewParlay.Key) Then Continue Do  'Parlay is in the List of LateLateEntry Parlays
             If Not NewParlay.ContainsKey AndAlso Not bCheckEntire Then Continue Do
 
             NewParlay.SetPossiblePushCount() 'call AFTER all the plays are added.

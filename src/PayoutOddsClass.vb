@@ -206,7 +206,7 @@ Public Class PayoutOddsClass
         For Each s As String In Tabs
             If Mid(s, 1, 1) = "[" Then  ' New lottery type tab
                 WorkingList = Nothing
-                Dim ListKey = PartBetween(s, "[", "]")  ' WorkingList Key
+                Dim ListKey = MyRoutines.PartBetween(s, "[", "]")  ' WorkingList Key
                 If Not Contains(ListKey) Then ' Adds the key if it isn't found, and uses that as the reference
                     ' The header is split into at most three parts: province, lottery type and
                     ' card number. A two-part header adds the list with an empty card number,

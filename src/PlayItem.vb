@@ -325,9 +325,9 @@ Public Class PlayItem
             If sngWinProb <= 0 Then
                 Return Space(6)
             ElseIf sngPushProb <= 0 Then
-                Return SFormat(sngWinProb, "##0.00")
+                Return MyRoutines.SFormat(sngWinProb, "##0.00")
             Else
-                Return SFormat(sngWinProb, "##0.00") & "/" & SFormat(sngPushProb, "##0.00")
+                Return MyRoutines.SFormat(sngWinProb, "##0.00") & "/" & MyRoutines.SFormat(sngPushProb, "##0.00")
             End If
         End Get
 
@@ -340,8 +340,8 @@ Public Class PlayItem
             Dim strPushProb As String = ""
 
             If value.Contains("/") Then
-                strProb = PartBefore(value, "/")
-                strPushProb = PartAfter(value, "/")
+                strProb = MyRoutines.PartBefore(value, "/")
+                strPushProb = MyRoutines.PartAfter(value, "/")
 
             Else
                 strProb = value
@@ -359,13 +359,13 @@ Public Class PlayItem
                     ' With fixed odds both values show two decimals with a spaced slash, otherwise
                     ' one decimal each.
                     If DefaultPayoutOdds > 0 Then ' if fixed odds, show with two decimal places, which %'s are input 2 decimas only
-                        txtProbPc.Text = SFormat(sngWinProb, "##0.00").Trim & " / " & SFormat(sngPushProb, "##0.00").Trim
+                        txtProbPc.Text = MyRoutines.SFormat(sngWinProb, "##0.00").Trim & " / " & MyRoutines.SFormat(sngPushProb, "##0.00").Trim
                     Else
-                        txtProbPc.Text = SFormat(sngWinProb, "##0.0").Trim & "/" & SFormat(sngPushProb, "##0.0").Trim
+                        txtProbPc.Text = MyRoutines.SFormat(sngWinProb, "##0.0").Trim & "/" & MyRoutines.SFormat(sngPushProb, "##0.0").Trim
                     End If
                 Else
                     sngPushProb = 0
-                    txtProbPc.Text = SFormat(sngWinProb, "##0.00").Trim
+                    txtProbPc.Text = MyRoutines.SFormat(sngWinProb, "##0.00").Trim
 
                 End If
 

@@ -43,7 +43,7 @@ Public Class PlaysCollection
         End Get
     End Property
 
-    Public Shadows Sub Add(ByVal PlayItemText As String)
+    Public Overloads Sub Add(ByVal PlayItemText As String)
         If PlayItemText.Trim = "" Then
             Exit Sub
         End If
@@ -122,7 +122,7 @@ Public Class PlaysCollection
 
                     'set win probabilities when first adding plays
                     'This code will bomb out if not logged in as an advanced user
-                    If MainPage.UserAccessLevel <> MainPage.AccessLevel.Basic Then
+                    If MainPage.UserAccessLevel <> MainPage.AccessLevels.Basic Then
                         If My.Settings.AutoFillWinProbs AndAlso Not Play.Locked Then
                             If IsNumeric(PayoutItem.WinProb) Then
                                 If IsNumeric(PayoutItem.PushProb) Then
@@ -199,7 +199,7 @@ Public Class PlaysCollection
 
                 'set win probabilities when first adding plays
                 'This code will bomb out if not logged in as an advanced user
-                If MainPage.UserAccessLevel <> MainPage.AccessLevel.Basic Then
+                If MainPage.UserAccessLevel <> MainPage.AccessLevels.Basic Then
                     If My.Settings.AutoFillWinProbs AndAlso Not Play.Locked Then
                         If IsNumeric(PayoutItem.WinProb) Then
                             ' Unlike the single-game branch, a push probability is not appended

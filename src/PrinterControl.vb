@@ -38,7 +38,7 @@ Public Class PrinterControl
         '-------------------------------------------------------------------
         ' Point spread payouts is not menu only driven so read in 
         If ProlineClass.LotteryType = "PointSpread" Then _
-        sPointSpreadPayouts = Provinces(ProlineClass.Province)(ProlineClass.ProgramNumber)
+        sPointSpreadPayouts = Provinces(ProlineClass.Province).PointSpreadPayouts(ProlineClass.ProgramNumber)
 
         '-------------------------------------------------------------------
         ' Get List of all currently installed printers

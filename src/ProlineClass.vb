@@ -62,7 +62,7 @@ Public Class ProlineClass
         vProgramNumber = ProgramNumber.Trim
 
         ' This date limits which day SavePlaysFile will write.
-        PlayFileDateEst = TimeNow.EST.Date
+        PlayFileDateEst = MyTime.TimeNow.EST.Date
 
         sDefaultPointSpreadPayout = Provinces(vProvince).DefaultPointSpreadPayout(vProgramNumber)
 
@@ -537,7 +537,7 @@ Public Class ProlineClass
 
         ' Saving only happens on the EST day this panel was created. A panel left open past
         ' midnight EST silently skips the save.
-        If PlayFileDateEst.Date <> TimeNow.EST.Date Then Exit Sub
+        If PlayFileDateEst.Date <> MyTime.TimeNow.EST.Date Then Exit Sub
 
         If FileToSave = "" Then
             'save the file using the last save filename
@@ -554,7 +554,7 @@ Public Class ProlineClass
         ' then PLAY LIST rows and PARLAY LIST rows. OpenPlaysFile skips lines by count, so this
         ' layout and the reader must change together.
         Dim Writer As New StreamWriter(FileToSave)
-        Dim DateOfFile As String = Format(TimeNow.EST, "MM-dd-yyyy")
+        Dim DateOfFile As String = Format(MyTime.TimeNow.EST, "MM-dd-yyyy")
         Writer.WriteLine(DateOfFile)
         Writer.WriteLine(My.Application.Info.Version.ToString)
         Writer.WriteLine(Province)

@@ -4,7 +4,7 @@ Partial Public Class frmParlayMaker
 #Region " Menu Code "
 
 
-    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
         OpenFileDialog.FileName = ""
         Dim MyDialogResult As DialogResult = OpenFileDialog.ShowDialog
         ' Cancel, an empty name, or the file the current tab already uses all leave things
@@ -51,7 +51,7 @@ Partial Public Class frmParlayMaker
         ProlineClass.SavePlaysFile(SaveFileDialog.FileName)
     End Sub
 
-    Private Sub mnuAddNewTabProline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAddNewTabProline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddNewTabProline.Click
         CreateNewTab(My.Settings.DefaultProvince, "Proline")
     End Sub
 
@@ -63,7 +63,7 @@ Partial Public Class frmParlayMaker
         CreateNewTab(parts(0), parts(1))
     End Sub
 
-    Private Sub mnuAddNewTabPointSpread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAddNewTabPointSpread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddNewTabPointSpread.Click
         CreateNewTab(My.Settings.DefaultProvince, "PointSpread")
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class frmParlayMaker
         CreateNewTab(parts(0), parts(1), parts(2))
     End Sub
 
-    Private Sub mnuAddNewTabPointTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAddNewTabPointTotals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddNewTabTotals.Click
         CreateNewTab(My.Settings.DefaultProvince, "Totals")
     End Sub
 
@@ -102,7 +102,7 @@ Partial Public Class frmParlayMaker
         TabControl.SelectedIndex = TabControl.TabPages.Count - 1
     End Sub
 
-    Private Sub mnuCloseTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseTab.Click
         ' The last remaining tab can't be closed.
         If colProlineClasses.Count < 2 Then Return
 
@@ -121,7 +121,7 @@ Partial Public Class frmParlayMaker
         TabControl.TabPages.Remove(SelectedTabPage)
     End Sub
 
-    Private Sub mnuCloseOtherTabs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseOtherTabs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseOtherTabs.Click
         If colProlineClasses.Count < 2 Then Return
 
         ' Keeps the current tab's object before the collection is cleared.
@@ -150,11 +150,11 @@ Partial Public Class frmParlayMaker
         Me.ProlineClass.Parlays.PrintParlayList()
     End Sub
 
-    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Me.Close()
     End Sub
 
-    Private Sub mnuRenameTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRenameTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRenameTab.Click
         Dim diaRenameTab As New diaRenameTab(Me.ProlineClass.TabName)
         Dim diaResult As DialogResult = diaRenameTab.ShowDialog()
 
@@ -170,11 +170,11 @@ Partial Public Class frmParlayMaker
         End If
     End Sub
 
-    Private Sub mnuPlaysNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPlaysNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlaysNew.Click
         Me.ProlineClass.Plays.Clear()
     End Sub
 
-    Private Sub mnuPlaysRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPlaysRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlaysRefresh.Click
         Me.ProlineClass.RefreshPlaysPanel()
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class frmParlayMaker
         mnuPrintRandom.Checked = Me.ProlineClass.PrintControl.TicketPrintRandom
     End Sub
 
-    Private Sub mnuIxvoTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuIxvoTo.Click
+    Private Sub mnuIxvoTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProlinePlayer.Click
         Dim funNormalWebSite As Process = Process.Start("http://www.parlayhelp.example/")
     End Sub
 
@@ -569,12 +569,12 @@ Partial Public Class frmParlayMaker
 
 #Region " Plays Options "
 
-    Private Sub mnuSortNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSortNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSortNow.Click
         Me.ProlineClass.Sort()
         Me.ProlineClass.RefreshPlaysPanel()
     End Sub
 
-    Private Sub mnuSortByTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSortByTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSortByTime.Click, mnuSortByNumber.Click, mnuSortByEdge.Click
         Dim MenuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         ' The three items act as one choice: all are cleared, then the clicked one is checked. Its
         ' Tag becomes the sort method.
@@ -592,7 +592,7 @@ Partial Public Class frmParlayMaker
         My.Settings.GplClearFirst = mnuClearListFirst.Checked
     End Sub
 
-    Private Sub mnuTodayAsKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTodayAsKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTodayAsKey.Click
         mnuTodayAsKey.Checked = Not mnuTodayAsKey.Checked
         My.Settings.GplSetTodayAsKey = mnuTodayAsKey.Checked
     End Sub
