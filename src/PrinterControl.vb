@@ -203,6 +203,11 @@ Public Class PrinterControl
 
     End Sub
 
+    Private Sub cmsPrintMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsPrint100Max.Click, cmsPrint300Max.Click, cmsPrint600Max.Click, cmsPrint999Max.Click, cmsPrint2000Max.Click, cmsPrint3000Max.Click, cmsPrintNoPayoutMax.Click
+        MaxTicketPayout = Val(CType(sender, ToolStripMenuItem).Text)
+        frmParlayMaker.mnuPrintMax_Reset()
+    End Sub
+
     Private Sub cboPrinters_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPrinters.SelectedIndexChanged
 
         ' retrieve the saved print alignment for the printer
