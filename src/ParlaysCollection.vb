@@ -469,7 +469,7 @@ Public Class ParlaysCollection
             ExpectedWin += VB.Val(objParlayItem.ExpectedWinInDollars_AsString)
             K = objParlayItem.Count
             For J = 1 To K
-                DescKey = objParlayItem(J)
+                DescKey = objParlayItem.Item(J)
                 If Not colAppearanceItems.Contains(DescKey) Then
                     AiNew = New AppearanceItem(DescKey)
                     colAppearanceItems.Add(AiNew, DescKey)
