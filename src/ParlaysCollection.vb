@@ -486,7 +486,7 @@ Public Class ParlaysCollection
         ' is present.
         For PayoutMaybe = 2 To 12
             If ParlayCountByLegs(PayoutMaybe) > 0 Then
-                S += LSet(VB.Str(PayoutMaybe), 2) & " Tms " & RSet(ParlayCountByLegs(PayoutMaybe), 4) & RSet("$" & BetSizeByLegs(PayoutMaybe), 8) & ControlChars.NewLine
+                S += RSet(PayoutMaybe, 2) & " Tms " & RSet(ParlayCountByLegs(PayoutMaybe), 4) & RSet("$" & BetSizeByLegs(PayoutMaybe), 8) & ControlChars.NewLine
                 OptionsFound += 1
             End If
 

@@ -218,18 +218,13 @@ Public Class ParlaysTests
         Tab = Form.ProlineClass
         Assert.AreEqual("PointSpread", Tab.LotteryType)
         AddPlays("1v", "2h", "3v", "4h", "5v")
-        For Each Play As PlayItem In Tab.Plays
-            Play.txtProbPc.Text = "60/10"
-            TestSupport.Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
-        Next
         Form.mnuLdoBox.PerformClick()
 
-        ' Sizes 4 and 5; no boxing yet. Four legs pay 10, three 5, two 2, one 1.25.
+        ' Sizes 4 and 5 at 60% win, 10% push; no boxing yet. Four legs pay 10, three 5, two 2.
         MakeParlayList()
         Assert.AreEqual(6, Rows().Count)
-        Dim Unboxed As Single = Tab.Parlays(0).PayoutAverage
         Assert.AreEqual(10, Tab.Parlays(0).Payout)
-        Assert.AreEqual(7.39, Unboxed, 0.01)
+        Assert.AreEqual(7.39, Tab.Parlays(0).PayoutAverage, 0.01)
         ' Box Games with 4 teams boxed: the four-play parlays use the boxed table.
         Tab.chkBoxGames.Checked = True
         Tab.mnuBox4Teams.Checked = True
@@ -237,6 +232,16 @@ Public Class ParlaysTests
         Assert.AreEqual("*", Tab.ParlaysListView.lvParlays.Items(0).SubItems(1).Text)
         Assert.AreEqual("", Tab.ParlaysListView.lvParlays.Items(5).SubItems(1).Text)
         Assert.AreEqual(7.43, Tab.Parlays(0).PayoutAverage, 0.01)
+
+        ' A ten-team parlay is priced from the table and counted under 10 in the summary.
+        AddPlays("6h", "7v", "8h", "9v", "10h")
+        Form.mnuParlaySize4.PerformClick()
+        Form.mnuParlaySize5.PerformClick()
+        Form.mnuParlaySize10.PerformClick()
+        MakeParlayList()
+        Assert.AreEqual(1, Rows().Count)
+        Assert.AreEqual(400, Tab.Parlays(0).Payout)
+        StringAssert.StartsWith("10 Tms    1", Split(Tab.txtParlaySummary.Text, ControlChars.NewLine)(1))
     End Sub
 
     <Test>
@@ -270,6 +275,11 @@ Public Class ParlaysTests
         Form.txtBankrollAdjust.Text = "2"
         MakeParlayList()
         Assert.AreEqual(537, Tab.Parlays(0).BetSize)
+        ' A play's Adj$ box scales the Kelly bets of the parlays that hold it.
+        Tab.Plays("  4H ").txtBetAdjust.Text = "0.5"
+        TestSupport.Raise(Tab.Plays("  4H ").txtBetAdjust, "LostFocus", EventArgs.Empty)
+        MakeParlayList()
+        CollectionAssert.AreEqual({537, 269, 269, 269}, BetSizes())
 
         ' FinalBetSize: fractions from .7 go up; under 2 is 2; corrected sizes go to the 5 from
         ' 20 to 30 and to the 10 above that.
@@ -292,11 +302,16 @@ Public Class ParlaysTests
 
     ' ---- Helpers ----
 
+    ''' <summary>Adds plays at 180 and 60%, or on fixed payouts at 60% win and 10% push.</summary>
     Private Sub AddPlays(ByVal ParamArray Texts() As String)
         For Each Text As String In Texts
             Tab.txtPlays.Text = Text
             TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
-            Price(Tab.Plays(Tab.Plays.Count - 1), "180", "60")
+            If Tab.PayoutPricesFixed Then
+                Price(Tab.Plays(Tab.Plays.Count - 1), "", "60/10")
+            Else
+                Price(Tab.Plays(Tab.Plays.Count - 1), "180", "60")
+            End If
         Next
     End Sub
 
