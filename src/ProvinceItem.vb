@@ -90,7 +90,7 @@ Public Class ProvinceItem
     '
     ReadOnly Property PointSpreadPayouts(Optional Sport As String = "") As Single()
         Get
-            If vName = "Western" AndAlso (Sport = "Hockey" Or Sport = "Baseball" Or Sport = "Golf") Then
+            If vName = "Western" AndAlso (Sport = "Hky" Or Sport = "Bbl" Or Sport = "Glf") Then
                 PointSpreadPayouts = WestPs_Hky
             Else
                 PointSpreadPayouts = sPointSpreadPayouts
@@ -110,7 +110,7 @@ Public Class ProvinceItem
     '
     ReadOnly Property DefaultPointSpreadPayout(Optional Sport As String = "") As Single
         Get
-            If vName = "Western" AndAlso (Sport = "Hockey" Or Sport = "Baseball" Or Sport = "Golf") Then
+            If vName = "Western" AndAlso (Sport = "Hky" Or Sport = "Bbl" Or Sport = "Glf") Then
                 DefaultPointSpreadPayout = 1.68
             Else
                 DefaultPointSpreadPayout = sDefaultPointSpreadPayout
