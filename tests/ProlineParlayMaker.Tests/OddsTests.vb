@@ -43,7 +43,7 @@ Public Class OddsTests
 
     <Test>
     Public Sub StartDownloadsOddsWhenTheStoredOnesAreOld()
-        Dim Form As frmParlayMaker = StartingForm(DownloadOnStart:=True)
+        Dim Form As frmParlayMaker = StartingForm()
         StartFeed(FeedText(Now))
 
         Assert.IsEmpty(TestSupport.Dialogs(Sub() TestSupport.Raise(Form, "Shown", EventArgs.Empty)))
@@ -70,9 +70,10 @@ Public Class OddsTests
 
     <Test>
     Public Sub StartReadsTodaysSavedOddsFile()
-        Dim Form As frmParlayMaker = StartingForm(DownloadOnStart:=False)
+        Dim Form As frmParlayMaker = StartingForm()
         IO.File.WriteAllText(MainPage.PayoutOddsFile, FeedText(Now))
 
+        ' Odds under 15 minutes old: no download on start, and no feed to download from.
         Assert.IsEmpty(TestSupport.Dialogs(Sub() TestSupport.Raise(Form, "Shown", EventArgs.Empty)))
 
         StringAssert.StartsWith("Payout odds last update at", Form.ProlineClass.staStatusReport.Text)
@@ -200,10 +201,9 @@ Public Class OddsTests
     ''' A Registered main window about to be shown, past the expiry check, on a version already
     ''' run (so What's New stays shut).
     ''' </summary>
-    Private Shared Function StartingForm(ByVal DownloadOnStart As Boolean) As frmParlayMaker
+    Private Shared Function StartingForm() As frmParlayMaker
         Global.ProlineParlayMaker.My.MySettings.Default.Reset()
         Global.ProlineParlayMaker.My.MySettings.Default.LastVersionRun = GetType(frmParlayMaker).Assembly.GetName().Version.ToString()
-        Global.ProlineParlayMaker.My.MySettings.Default.DownloadOddsOnStart = DownloadOnStart
         Dim Form As frmParlayMaker = TestSupport.LoadMainForm(KeepSettings:=True)
         MainPage.UserAccessLevel = MainPage.AccessLevels.Registered
         MainPage.ProgramHasExpired = False
