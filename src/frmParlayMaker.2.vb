@@ -371,6 +371,7 @@ Partial Public Class frmParlayMaker
         If ErrorMessage = "" Then
             For Each item As ProlineClass In colProlineClasses
                 item.Plays.RefreshValues()
+                item.RefreshLleList()
                 item.staStatusReport.Text = ProlinePayoutOdds.LastUpdateStatus
             Next item
         End If

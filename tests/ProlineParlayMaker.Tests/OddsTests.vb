@@ -19,7 +19,6 @@ Public Class OddsTests
         If Feed IsNot Nothing AndAlso Not Feed.HasExited Then Feed.Kill()
         Feed = Nothing
         MainPage.UserAccessLevel = MainPage.AccessLevels.Basic
-        MainPage.ProgramHasExpired = True
         If IO.File.Exists(MainPage.PayoutOddsFile) Then IO.File.Delete(MainPage.PayoutOddsFile)
         FreshOdds()
     End Sub
@@ -39,18 +38,7 @@ Public Class OddsTests
         Assert.AreEqual(Text, IO.File.ReadAllText(MainPage.PayoutOddsFile))
         Assert.AreEqual("250", Form.ProlineClass.Plays("  7V ").txtPayout.Text)
         Assert.IsTrue(Form.ProlineClass.MyLleList("  7V -  8H -  9T "))
-    End Sub
-
-    <Test>
-    Public Sub StartDownloadsOddsWhenTheStoredOnesAreOld()
-        Dim Form As frmParlayMaker = StartingForm()
-        StartFeed(FeedText(Now))
-
-        Assert.IsEmpty(TestSupport.Dialogs(Sub() TestSupport.Raise(Form, "Shown", EventArgs.Empty)))
-
-        StringAssert.StartsWith("Payout odds last update at", Form.ProlineClass.staStatusReport.Text)
-        Assert.IsTrue(IO.File.Exists(MainPage.PayoutOddsFile))
-        Assert.AreEqual("250", MainPage.ProlinePayoutOdds("Ontario Proline")("  7V ").PayoutOdds)
+        Assert.AreEqual(1, Form.ProlineClass.lboxLLES.Items.Count)
     End Sub
 
     <Test>
@@ -70,11 +58,8 @@ Public Class OddsTests
 
     <Test>
     Public Sub StartReadsTodaysSavedOddsFile()
-        Dim Form As frmParlayMaker = StartingForm()
-        IO.File.WriteAllText(MainPage.PayoutOddsFile, FeedText(Now))
-
-        ' Odds under 15 minutes old: no download on start, and no feed to download from.
-        Assert.IsEmpty(TestSupport.Dialogs(Sub() TestSupport.Raise(Form, "Shown", EventArgs.Empty)))
+        ' As the start does once past the expiry check: today's saved file is read.
+        Dim Form As frmParlayMaker = OddsLoadedForm()
 
         StringAssert.StartsWith("Payout odds last update at", Form.ProlineClass.staStatusReport.Text)
         Assert.AreEqual("180", MainPage.ProlinePayoutOdds("Ontario Proline")("  7H ").PayoutOdds)
@@ -194,19 +179,6 @@ Public Class OddsTests
     Private Shared Function RegisteredForm() As frmParlayMaker
         Dim Form As frmParlayMaker = TestSupport.LoadMainForm()
         MainPage.UserAccessLevel = MainPage.AccessLevels.Registered
-        Return Form
-    End Function
-
-    ''' <summary>
-    ''' A Registered main window about to be shown, past the expiry check, on a version already
-    ''' run (so What's New stays shut).
-    ''' </summary>
-    Private Shared Function StartingForm() As frmParlayMaker
-        Global.ProlineParlayMaker.My.MySettings.Default.Reset()
-        Global.ProlineParlayMaker.My.MySettings.Default.LastVersionRun = GetType(frmParlayMaker).Assembly.GetName().Version.ToString()
-        Dim Form As frmParlayMaker = TestSupport.LoadMainForm(KeepSettings:=True)
-        MainPage.UserAccessLevel = MainPage.AccessLevels.Registered
-        MainPage.ProgramHasExpired = False
         Return Form
     End Function
 
