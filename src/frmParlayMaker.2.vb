@@ -119,6 +119,7 @@ Partial Public Class frmParlayMaker
         colProlineClasses.Remove(TabControl.SelectedIndex + 1)
         TabNamesInUse.Remove(SelectedTabPage.Text)
         TabControl.TabPages.Remove(SelectedTabPage)
+        TabIndexChange(TabControl.SelectedIndex)
     End Sub
 
     Private Sub mnuCloseOtherTabs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseOtherTabs.Click
