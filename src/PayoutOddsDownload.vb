@@ -242,6 +242,7 @@ Public Class LleCollectionClass
     Public Sub Save()
         Dim LleUpdateFile As String = IO.Path.Combine(IxvoToDirectory, "LleList.txt")
         Dim wr As New IO.StreamWriter(LleUpdateFile)
+        wr.NewLine = vbCrLf
 
 
         Dim s As String = Format(Today.Date, "MM-dd-yyyy")
