@@ -96,4 +96,126 @@ Public Class TabsTests
         Assert.AreEqual(1, Form.TabControl.TabPages.Count)
     End Sub
 
+
+    <Test>
+    Public Sub SaveAsWritesAPlaysFileThatOpenReadsIntoANewTab()
+        Dim Form As frmParlayMaker = LoadForm()
+        Dim Tab As ProlineClass = Form.ProlineClass
+        AddPlays(Tab, "12v")
+        AddPlays(Tab, "14h")
+        Tab.Plays(0).txtPayout.Text = "175"
+        TestSupport.Raise(Tab.Plays(0).txtPayout, "LostFocus", EventArgs.Empty)
+        Tab.Plays(0).txtProbPc.Text = "60/5"
+        TestSupport.Raise(Tab.Plays(0).txtProbPc, "LostFocus", EventArgs.Empty)
+        Tab.Plays(1).mnuStatusKey.PerformClick()
+        Tab.Plays(1).mnuLock.PerformClick()
+        Form.mnuParlaySize4.PerformClick()
+        Form.mnuCorrectBetSize.PerformClick()
+        Dim Path As String = IO.Path.Combine(MainPage.IxvoToDirectory, "My_Plays.set")
+
+        CollectionAssert.AreEqual({"Save As"}, TestSupport.Dialogs(Sub() Form.mnuSaveAs.PerformClick(), FileDialogAnswer(Path)))
+        Assert.IsTrue(IO.File.Exists(Path))
+        Form.mnuAddNewTabProline.PerformClick()
+        CollectionAssert.AreEqual({"Open"}, TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path)))
+
+        Assert.AreEqual("Ontario Proline|Ontario Proline (2)|My Plays", PageNames(Form))
+        Dim Opened As ProlineClass = Form.colProlineClasses(3)
+        Assert.AreEqual(2, Opened.Plays.Count)
+        Assert.AreEqual(" 12V ", Opened.Plays(0).PlayDescription)
+        Assert.AreEqual(" 175", Opened.Plays(0).PayoutOdds_AsString)
+        Assert.AreEqual(Tab.Plays(0).WinProb_AsString, Opened.Plays(0).WinProb_AsString)
+        Assert.AreEqual(PlayItem.PlayStatus.Key, Opened.Plays(1).Status)
+        Assert.IsTrue(Opened.Plays(1).Locked)
+        Assert.IsTrue(Opened.ParlaySizeByPlays(4))
+        Assert.IsTrue(Opened.CorrectBetSizes)
+    End Sub
+
+    <Test>
+    Public Sub ClosingSavesTabsPlaysAndOptionsThatTheNextLoadRestores()
+        Dim Form As frmParlayMaker = LoadForm()
+        AddPlays(Form.ProlineClass, "12v")
+        Form.mnuAddTabWestPS_hky.PerformClick()
+        AddPlays(Form.ProlineClass, "7h")
+        Form.mnuParlaySize5.PerformClick()
+        Form.mnuSortByEdge.PerformClick()
+        Form.txtBankroll.Text = "750"
+        CloseForm(Form)
+
+        Form = LoadForm(KeepSettings:=True)
+        Assert.AreEqual("Ontario Proline|Western PointSpread Hky", PageNames(Form))
+        Dim Western As ProlineClass = Form.colProlineClasses(2)
+        Assert.AreEqual(" 12V ", Form.ProlineClass.Plays(0).PlayDescription)
+        Assert.AreEqual("  7H ", Western.Plays(0).PlayDescription)
+        Assert.IsTrue(Western.ParlaySizeByPlays(5))
+        Assert.IsTrue(Form.mnuSortByEdge.Checked)
+        Assert.AreEqual("750", Form.txtBankroll.Text)
+    End Sub
+
+
+    <Test>
+    Public Sub RequestNewTabNameNumbersNamesInUse()
+        MainPage.TabNamesInUse.Clear()
+        Assert.AreEqual("Ontario Proline", MainPage.RequestNewTabName("Ontario Proline"))
+        MainPage.TabNamesInUse.Add("Ontario Proline", "Ontario Proline")
+        Assert.AreEqual("Ontario Proline (2)", MainPage.RequestNewTabName("Ontario Proline"))
+        MainPage.TabNamesInUse.Add("Ontario Proline (2)", "Ontario Proline (2)")
+        Assert.AreEqual("Ontario Proline (3)", MainPage.RequestNewTabName("Ontario Proline"))
+        ' A numbered name in use drops its number, then takes the next free one.
+        Assert.AreEqual("Ontario Proline (3)", MainPage.RequestNewTabName("Ontario Proline (2)"))
+        MainPage.TabNamesInUse.Remove("Ontario Proline")
+        Assert.AreEqual("Ontario Proline", MainPage.RequestNewTabName("Ontario Proline (2)"))
+        Assert.AreEqual("Ontario Proline (5)", MainPage.RequestNewTabName("Ontario Proline (5)"))
+    End Sub
+
+    <Test>
+    Public Sub OpenLeavesOutTheTabsOwnFileOlderVersionsAndEarlierDays()
+        Dim Form As frmParlayMaker = LoadForm()
+        AddPlays(Form.ProlineClass, "12v")
+        Dim Path As String = IO.Path.Combine(MainPage.IxvoToDirectory, "Kept.set")
+        TestSupport.Dialogs(Sub() Form.mnuSaveAs.PerformClick(), FileDialogAnswer(Path))
+        TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
+        Assert.AreEqual(1, Form.TabControl.TabPages.Count)
+
+        Form.mnuAddNewTabProline.PerformClick()
+        Dim Lines() As String = IO.File.ReadAllLines(Path)
+        Dim Today As String = Lines(0)
+        Lines(1) = "1.6.0.3"
+        IO.File.WriteAllLines(Path, Lines)
+        TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
+        Assert.AreEqual(2, Form.TabControl.TabPages.Count)
+
+        Lines(0) = Format(MyTime.TimeNow.EST.Date.AddDays(-1), "MM-dd-yyyy")
+        Lines(1) = "1.6.0.4"
+        IO.File.WriteAllLines(Path, Lines)
+        TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
+        Assert.AreEqual(2, Form.TabControl.TabPages.Count)
+
+        Lines(0) = Today
+        IO.File.WriteAllLines(Path, Lines)
+        TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
+        Assert.AreEqual("Ontario Proline|Ontario Proline (2)|Kept", PageNames(Form))
+    End Sub
+
+    <Test>
+    Public Sub LoadDropsTabsSavedOnEarlierDaysOrWithoutAFile()
+        Dim Form As frmParlayMaker = LoadForm()
+        Form.mnuAddTabWestProps.PerformClick()
+        AddPlays(Form.ProlineClass, "3v")
+        Form.TabControl.SelectedIndex = 0
+        Form.mnuCloseTab.PerformClick()
+        Form.mnuAddNewTabProline.PerformClick()
+        CloseForm(Form)
+
+        Dim Saved As System.Collections.Specialized.StringCollection = Global.ProlineParlayMaker.My.MySettings.Default.ParlayClasses
+        Dim Western() As String = Saved(0).Split(","c)
+        Saved(0) = String.Join(",", Western, 0, 4) & "," & MyTime.TimeNow.EST.Date.AddDays(-1)
+        IO.File.Delete(Saved(1).Split(","c)(3))
+        Form = LoadForm(KeepSettings:=True)
+
+        ' Nothing restored: one new tab for the first tab's province, which closing recorded.
+        Assert.AreEqual("Western Proline", PageNames(Form))
+        Assert.AreEqual(0, Form.ProlineClass.Plays.Count)
+        Assert.IsFalse(IO.File.Exists(Western(3)))
+    End Sub
+
 End Class
