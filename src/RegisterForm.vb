@@ -58,7 +58,7 @@ Public Class RegisterForm
             txtProgress.Text = "  Sorry, there was an error connecting to betsheet.example" & vbCrLf
             txtProgress.Text = txtProgress.Text & "  Please try again later." & vbCrLf
         ElseIf MainPage.UserAccessLevel = MainPage.AccessLevels.Basic Then
-            txtProgress.Text = "  Sorry, this combination of User Name and Password is not recgonised" & vbCrLf
+            txtProgress.Text = "  Sorry, this combination of User Name and Password is not recognised" & vbCrLf
             txtProgress.Text = txtProgress.Text & "  Please contact BetSheet at support@betsheet.example" & vbCrLf
             My.Settings.UserName = ""
             My.Settings.Password = ""

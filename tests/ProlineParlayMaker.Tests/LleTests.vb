@@ -26,8 +26,12 @@ Public Class LleTests
         For Each List As LleList In MainPage.LLECollection
             List.Clear()
         Next
-        Dim File As String = IO.Path.Combine(MainPage.IxvoToDirectory, "LleList.txt")
-        If IO.File.Exists(File) Then IO.File.Delete(File)
+        ' Closing the form also wrote each tab's files.
+        For Each Pattern As String In New String() {"*.set", "*.dst", "LleList.txt"}
+            For Each File As String In IO.Directory.GetFiles(MainPage.IxvoToDirectory, Pattern)
+                IO.File.Delete(File)
+            Next
+        Next
     End Sub
 
     <Test>

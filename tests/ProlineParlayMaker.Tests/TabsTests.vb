@@ -218,4 +218,20 @@ Public Class TabsTests
         Assert.IsFalse(IO.File.Exists(Western(3)))
     End Sub
 
+
+    <Test>
+    Public Sub PlainNewTabItemsUseTheDefaultProvince()
+        TestSupport.LoadMainForm()
+        Global.ProlineParlayMaker.My.MySettings.Default.DefaultProvince = "BritishColumbia"
+        Dim Form As frmParlayMaker = LoadForm(KeepSettings:=True)
+        Assert.IsTrue(Form.mnuAddNewTabPointSpread.Available)
+        Assert.IsFalse(Form.mnuAddNewTabPS_OLG.Available)
+        Form.mnuAddNewTabPointSpread.PerformClick()
+        Form.mnuAddNewTabTotals.PerformClick()
+        Assert.AreEqual("BritishColumbia Proline|BritishColumbia PointSpread|BritishColumbia Totals", PageNames(Form))
+        ' British Columbia's Totals have fixed payouts, as every PointSpread does.
+        Assert.IsTrue(Form.ProlineClass.PayoutPricesFixed)
+        Assert.AreEqual("Proline Parlay Maker  [Totals  BritishColumbia]", Form.Text)
+    End Sub
+
 End Class
