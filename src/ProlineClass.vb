@@ -123,7 +123,7 @@ Public Class ProlineClass
         End If
 
         Dim TabDescription As String
-        TabDescription = vProvince & " " & vLotteryType
+        TabDescription = TabNumberString & vProvince & " " & vLotteryType
         If ProgramNumber <> "" Then TabDescription &= " " & ProgramNumber
         TabName = TabDescription
 

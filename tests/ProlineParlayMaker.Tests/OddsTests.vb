@@ -94,7 +94,7 @@ Public Class OddsTests
 
         Form.mnuAddNewTabProps_OLG_1.PerformClick()
 
-        Assert.AreEqual("Ontario Props 123", Form.TabControl.SelectedTab.Text)
+        Assert.AreEqual("OLG Ontario Props 123", Form.TabControl.SelectedTab.Text)
         Dim Card As ProlineClass = CType(Form.TabControl.SelectedTab.Controls(0), ProlineClass)
         Assert.AreEqual("123", Card.ProgramNumber)
         Assert.IsTrue(Card.MyPayoutList.Contains("  1O "))

@@ -6,7 +6,7 @@ Public Class StartTests
         Dim Form As frmParlayMaker = TestSupport.LoadMainForm()
 
         Assert.AreEqual(1, Form.TabControl.TabPages.Count)
-        Assert.AreEqual("Ontario Proline", Form.TabControl.TabPages(0).Text)
+        Assert.AreEqual("OLG Ontario Proline", Form.TabControl.TabPages(0).Text)
         Assert.AreEqual("Proline Parlay Maker  [Proline  Ontario]", Form.Text)
         Assert.AreEqual("Ontario", Form.ProlineClass.Province)
         ' Basic access: no odds tools; Ontario: its own new-tab menus.

@@ -65,8 +65,8 @@ Public Class TabsTests
         Form.mnuAddNewTabProps_OLG_0.PerformClick()
         Form.mnuAddTabWestPS_hky.PerformClick()
         Form.mnuAddTabWestProps.PerformClick()
-        Assert.AreEqual("Ontario Proline|Ontario Proline (2)|Ontario PointSpread Nfl|Ontario Props|Western PointSpread Hky|Western Props", PageNames(Form))
-        Assert.AreEqual("Western Props", Form.ProlineClass.TabName)
+        Assert.AreEqual("OLG Ontario Proline|OLG Ontario Proline (2)|OLG Ontario PointSpread Nfl|OLG Ontario Props|WCLC Western PointSpread Hky|WCLC Western Props", PageNames(Form))
+        Assert.AreEqual("WCLC Western Props", Form.ProlineClass.TabName)
         Assert.AreEqual("Proline Parlay Maker  [Props  Western]", Form.Text)
 
         Form.TabControl.SelectedIndex = 4
@@ -84,16 +84,21 @@ Public Class TabsTests
 
         Form.TabControl.SelectedIndex = 0
         Form.mnuCloseTab.PerformClick()
-        Assert.AreEqual("Ontario Proline (2)|Ontario PointSpread Nfl|Ontario Props|Hockey|Western Props", PageNames(Form))
-        Assert.AreEqual("Ontario Proline (2)", Form.ProlineClass.TabName)
+        Assert.AreEqual("OLG Ontario Proline (2)|OLG Ontario PointSpread Nfl|OLG Ontario Props|Hockey|WCLC Western Props", PageNames(Form))
+        Assert.AreEqual("OLG Ontario Proline (2)", Form.ProlineClass.TabName)
 
         Form.TabControl.SelectedIndex = 1
         Assert.AreEqual("Proline Parlay Maker  [NFL PointSpread  Ontario]", Form.Text)
         Form.mnuCloseOtherTabs.PerformClick()
-        Assert.AreEqual("Ontario PointSpread Nfl", PageNames(Form))
+        Assert.AreEqual("OLG Ontario PointSpread Nfl", PageNames(Form))
         Assert.AreEqual(1, Form.colProlineClasses.Count)
         Form.mnuCloseTab.PerformClick()
         Assert.AreEqual(1, Form.TabControl.TabPages.Count)
+
+        ' Long tab names, on by default, start with the lottery's id; short ones don't.
+        Form.mnuUseLongTabNames.Checked = False
+        Form.mnuAddTabWestProps.PerformClick()
+        Assert.AreEqual("Western Props", Form.ProlineClass.TabName)
     End Sub
 
 
@@ -118,7 +123,7 @@ Public Class TabsTests
         Form.mnuAddNewTabProline.PerformClick()
         CollectionAssert.AreEqual({"Open"}, TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path)))
 
-        Assert.AreEqual("Ontario Proline|Ontario Proline (2)|My Plays", PageNames(Form))
+        Assert.AreEqual("OLG Ontario Proline|OLG Ontario Proline (2)|My Plays", PageNames(Form))
         Dim Opened As ProlineClass = Form.colProlineClasses(3)
         Assert.AreEqual(2, Opened.Plays.Count)
         Assert.AreEqual(" 12V ", Opened.Plays(0).PlayDescription)
@@ -142,7 +147,7 @@ Public Class TabsTests
         CloseForm(Form)
 
         Form = LoadForm(KeepSettings:=True)
-        Assert.AreEqual("Ontario Proline|Western PointSpread Hky", PageNames(Form))
+        Assert.AreEqual("OLG Ontario Proline|WCLC Western PointSpread Hky", PageNames(Form))
         Dim Western As ProlineClass = Form.colProlineClasses(2)
         Assert.AreEqual(" 12V ", Form.ProlineClass.Plays(0).PlayDescription)
         Assert.AreEqual("  7H ", Western.Plays(0).PlayDescription)
@@ -155,16 +160,16 @@ Public Class TabsTests
     <Test>
     Public Sub RequestNewTabNameNumbersNamesInUse()
         MainPage.TabNamesInUse.Clear()
-        Assert.AreEqual("Ontario Proline", MainPage.RequestNewTabName("Ontario Proline"))
-        MainPage.TabNamesInUse.Add("Ontario Proline", "Ontario Proline")
-        Assert.AreEqual("Ontario Proline (2)", MainPage.RequestNewTabName("Ontario Proline"))
-        MainPage.TabNamesInUse.Add("Ontario Proline (2)", "Ontario Proline (2)")
-        Assert.AreEqual("Ontario Proline (3)", MainPage.RequestNewTabName("Ontario Proline"))
+        Assert.AreEqual("OLG Ontario Proline", MainPage.RequestNewTabName("OLG Ontario Proline"))
+        MainPage.TabNamesInUse.Add("OLG Ontario Proline", "OLG Ontario Proline")
+        Assert.AreEqual("OLG Ontario Proline (2)", MainPage.RequestNewTabName("OLG Ontario Proline"))
+        MainPage.TabNamesInUse.Add("OLG Ontario Proline (2)", "OLG Ontario Proline (2)")
+        Assert.AreEqual("OLG Ontario Proline (3)", MainPage.RequestNewTabName("OLG Ontario Proline"))
         ' A numbered name in use drops its number, then takes the next free one.
-        Assert.AreEqual("Ontario Proline (3)", MainPage.RequestNewTabName("Ontario Proline (2)"))
-        MainPage.TabNamesInUse.Remove("Ontario Proline")
-        Assert.AreEqual("Ontario Proline", MainPage.RequestNewTabName("Ontario Proline (2)"))
-        Assert.AreEqual("Ontario Proline (5)", MainPage.RequestNewTabName("Ontario Proline (5)"))
+        Assert.AreEqual("OLG Ontario Proline (3)", MainPage.RequestNewTabName("OLG Ontario Proline (2)"))
+        MainPage.TabNamesInUse.Remove("OLG Ontario Proline")
+        Assert.AreEqual("OLG Ontario Proline", MainPage.RequestNewTabName("OLG Ontario Proline (2)"))
+        Assert.AreEqual("OLG Ontario Proline (5)", MainPage.RequestNewTabName("OLG Ontario Proline (5)"))
     End Sub
 
     <Test>
@@ -193,7 +198,7 @@ Public Class TabsTests
         Lines(0) = Today
         IO.File.WriteAllLines(Path, Lines)
         TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
-        Assert.AreEqual("Ontario Proline|Ontario Proline (2)|Kept", PageNames(Form))
+        Assert.AreEqual("OLG Ontario Proline|OLG Ontario Proline (2)|Kept", PageNames(Form))
     End Sub
 
     <Test>
@@ -213,7 +218,7 @@ Public Class TabsTests
         Form = LoadForm(KeepSettings:=True)
 
         ' Nothing restored: one new tab for the first tab's province, which closing recorded.
-        Assert.AreEqual("Western Proline", PageNames(Form))
+        Assert.AreEqual("WCLC Western Proline", PageNames(Form))
         Assert.AreEqual(0, Form.ProlineClass.Plays.Count)
         Assert.IsFalse(IO.File.Exists(Western(3)))
     End Sub
@@ -228,7 +233,7 @@ Public Class TabsTests
         Assert.IsFalse(Form.mnuAddNewTabPS_OLG.Available)
         Form.mnuAddNewTabPointSpread.PerformClick()
         Form.mnuAddNewTabTotals.PerformClick()
-        Assert.AreEqual("BritishColumbia Proline|BritishColumbia PointSpread|BritishColumbia Totals", PageNames(Form))
+        Assert.AreEqual("BC BritishColumbia Proline|BC BritishColumbia PointSpread|BC BritishColumbia Totals", PageNames(Form))
         ' British Columbia's Totals have fixed payouts, as every PointSpread does.
         Assert.IsTrue(Form.ProlineClass.PayoutPricesFixed)
         Assert.AreEqual("Proline Parlay Maker  [Totals  BritishColumbia]", Form.Text)
