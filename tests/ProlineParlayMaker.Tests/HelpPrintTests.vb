@@ -25,15 +25,9 @@ Public Class HelpPrintTests
     Public Sub PrintWritesTheListInTheChosenColumns()
         Dim Form As frmParlayMaker = TestSupport.LoadMainForm()
         Dim Tab As ProlineClass = Form.ProlineClass
-        For Each Play As String In {"1v", "2v", "3v"}
-            Tab.txtPlays.Text = Play
-            TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
-        Next
+        TestSupport.AddPlays(Tab, "1v", "2v", "3v")
         For Each Play As PlayItem In Tab.Plays
-            Play.txtPayout.Text = "180"
-            TestSupport.Raise(Play.txtPayout, "LostFocus", EventArgs.Empty)
-            Play.txtProbPc.Text = "60"
-            TestSupport.Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
+            TestSupport.Price(Play, "180", "60")
         Next
         TestSupport.Raise(Tab.ParlaysListView.cmdParlay, "Click", EventArgs.Empty)
         ' Print columns: payout and win probability only.

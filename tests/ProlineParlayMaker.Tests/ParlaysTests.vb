@@ -156,7 +156,7 @@ Public Class ParlaysTests
         TestSupport.Raise(Tab.cmdListClear, "Click", EventArgs.Empty)
         AddPlays("1v", "2h", "3v")
         AddPlays("6UV", "1u")
-        Price(Tab.Plays("  6U -  6V "), "300", "40")
+        TestSupport.Price(Tab.Plays("  6U -  6V "), "300", "40")
 
         ' Count linked plays as 1 play: size 3 by plays, so 1V and 1U never meet.
         MakeParlayList()
@@ -305,21 +305,13 @@ Public Class ParlaysTests
     ''' <summary>Adds plays at 180 and 60%, or on fixed payouts at 60% win and 10% push.</summary>
     Private Sub AddPlays(ByVal ParamArray Texts() As String)
         For Each Text As String In Texts
-            Tab.txtPlays.Text = Text
-            TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
+            TestSupport.AddPlays(Tab, Text)
             If Tab.PayoutPricesFixed Then
-                Price(Tab.Plays(Tab.Plays.Count - 1), "", "60/10")
+                TestSupport.Price(Tab.Plays(Tab.Plays.Count - 1), "", "60/10")
             Else
-                Price(Tab.Plays(Tab.Plays.Count - 1), "180", "60")
+                TestSupport.Price(Tab.Plays(Tab.Plays.Count - 1), "180", "60")
             End If
         Next
-    End Sub
-
-    Private Shared Sub Price(ByVal Play As PlayItem, ByVal Payout As String, ByVal Prob As String)
-        Play.txtPayout.Text = Payout
-        TestSupport.Raise(Play.txtPayout, "LostFocus", EventArgs.Empty)
-        Play.txtProbPc.Text = Prob
-        TestSupport.Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
     End Sub
 
     Private Sub MakeParlayList()

@@ -8,7 +8,7 @@ Public Class PlaysTests
     <Test>
     Public Sub PlaysAreAddedSetRemovedClearedAndSorted()
         Dim Tab As ProlineClass = TestSupport.LoadMainForm().ProlineClass
-        Dim Seen As List(Of String) = TestSupport.Dialogs(Sub() AddPlays(Tab, "12v", "14h", "12UV", "abc", " 12V"))
+        Dim Seen As List(Of String) = TestSupport.Dialogs(Sub() TestSupport.AddPlays(Tab, "12v", "14h", "12UV", "abc", " 12V"))
 
         CollectionAssert.AreEqual({"abc is not a valid play description", "This entry has already been added to the list"}, Seen)
         CollectionAssert.AreEqual({" 12V ", " 14H ", " 12U - 12V "}, Descriptions(Tab))
@@ -30,9 +30,9 @@ Public Class PlaysTests
         Assert.IsTrue(Play.Locked)
 
         ' Edges typed into the rows; the context menu sorts by edge, the Plays menu by number.
-        Price(Tab.Plays(" 12V "), "180", "50")
-        Price(Tab.Plays(" 14H "), "200", "55")
-        Price(Tab.Plays(" 12U - 12V "), "300", "40")
+        TestSupport.Price(Tab.Plays(" 12V "), "180", "50")
+        TestSupport.Price(Tab.Plays(" 14H "), "200", "55")
+        TestSupport.Price(Tab.Plays(" 12U - 12V "), "300", "40")
         Assert.AreEqual("+20.00", Tab.Plays(" 12U - 12V ").WinExpect)
         Tab.cmsPlays_SortByEdge.PerformClick()
         CollectionAssert.AreEqual({" 12U - 12V ", " 14H ", " 12V "}, Descriptions(Tab))
@@ -74,20 +74,6 @@ Public Class PlaysTests
         Assert.AreEqual("  4O ", PlaysCollection.ConvertPlayItem("Ontario", "Props", "4o"))
         Assert.AreEqual("  4T ", PlaysCollection.ConvertPlayItem("Western", "Props", "4t"))
         Assert.AreEqual("", PlaysCollection.ConvertPlayItem("Western", "Props", "4o"))
-    End Sub
-
-    Private Shared Sub AddPlays(ByVal Tab As ProlineClass, ByVal ParamArray Texts() As String)
-        For Each Text As String In Texts
-            Tab.txtPlays.Text = Text
-            TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
-        Next
-    End Sub
-
-    Private Shared Sub Price(ByVal Play As PlayItem, ByVal Payout As String, ByVal Prob As String)
-        Play.txtPayout.Text = Payout
-        TestSupport.Raise(Play.txtPayout, "LostFocus", EventArgs.Empty)
-        Play.txtProbPc.Text = Prob
-        TestSupport.Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
     End Sub
 
     Private Shared Function Descriptions(ByVal Tab As ProlineClass) As List(Of String)

@@ -29,11 +29,6 @@ Public Class TabsTests
                End Sub
     End Function
 
-    Private Shared Sub AddPlays(ByVal Tab As ProlineClass, ByVal Text As String)
-        Tab.txtPlays.Text = Text
-        TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
-    End Sub
-
     Private Shared Function PageNames(ByVal Form As frmParlayMaker) As String
         Dim Names As New List(Of String)
         For Each Page As TabPage In Form.TabControl.TabPages
@@ -106,12 +101,9 @@ Public Class TabsTests
     Public Sub SaveAsWritesAPlaysFileThatOpenReadsIntoANewTab()
         Dim Form As frmParlayMaker = LoadForm()
         Dim Tab As ProlineClass = Form.ProlineClass
-        AddPlays(Tab, "12v")
-        AddPlays(Tab, "14h")
-        Tab.Plays(0).txtPayout.Text = "175"
-        TestSupport.Raise(Tab.Plays(0).txtPayout, "LostFocus", EventArgs.Empty)
-        Tab.Plays(0).txtProbPc.Text = "60/5"
-        TestSupport.Raise(Tab.Plays(0).txtProbPc, "LostFocus", EventArgs.Empty)
+        TestSupport.AddPlays(Tab, "12v")
+        TestSupport.AddPlays(Tab, "14h")
+        TestSupport.Price(Tab.Plays(0), "175", "60/5")
         Tab.Plays(1).mnuStatusKey.PerformClick()
         Tab.Plays(1).mnuLock.PerformClick()
         Form.mnuParlaySize4.PerformClick()
@@ -138,9 +130,9 @@ Public Class TabsTests
     <Test>
     Public Sub ClosingSavesTabsPlaysAndOptionsThatTheNextLoadRestores()
         Dim Form As frmParlayMaker = LoadForm()
-        AddPlays(Form.ProlineClass, "12v")
+        TestSupport.AddPlays(Form.ProlineClass, "12v")
         Form.mnuAddTabWestPS_hky.PerformClick()
-        AddPlays(Form.ProlineClass, "7h")
+        TestSupport.AddPlays(Form.ProlineClass, "7h")
         Form.mnuParlaySize5.PerformClick()
         Form.mnuSortByEdge.PerformClick()
         Form.txtBankroll.Text = "750"
@@ -175,7 +167,7 @@ Public Class TabsTests
     <Test>
     Public Sub OpenLeavesOutTheTabsOwnFileOlderVersionsAndEarlierDays()
         Dim Form As frmParlayMaker = LoadForm()
-        AddPlays(Form.ProlineClass, "12v")
+        TestSupport.AddPlays(Form.ProlineClass, "12v")
         Dim Path As String = IO.Path.Combine(MainPage.IxvoToDirectory, "Kept.set")
         TestSupport.Dialogs(Sub() Form.mnuSaveAs.PerformClick(), FileDialogAnswer(Path))
         TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
@@ -205,7 +197,7 @@ Public Class TabsTests
     Public Sub LoadDropsTabsSavedOnEarlierDaysOrWithoutAFile()
         Dim Form As frmParlayMaker = LoadForm()
         Form.mnuAddTabWestProps.PerformClick()
-        AddPlays(Form.ProlineClass, "3v")
+        TestSupport.AddPlays(Form.ProlineClass, "3v")
         Form.TabControl.SelectedIndex = 0
         Form.mnuCloseTab.PerformClick()
         Form.mnuAddNewTabProline.PerformClick()

@@ -32,6 +32,22 @@ Public Class TestSupport
         Return Form
     End Function
 
+    ''' <summary>Types each play into the tab's box and presses Add, as a user does.</summary>
+    Public Shared Sub AddPlays(ByVal Tab As ProlineClass, ByVal ParamArray Texts() As String)
+        For Each Text As String In Texts
+            Tab.txtPlays.Text = Text
+            Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
+        Next
+    End Sub
+
+    ''' <summary>Types a payout and a win probability into a play's row, leaving each box.</summary>
+    Public Shared Sub Price(ByVal Play As PlayItem, ByVal Payout As String, ByVal Prob As String)
+        Play.txtPayout.Text = Payout
+        Raise(Play.txtPayout, "LostFocus", EventArgs.Empty)
+        Play.txtProbPc.Text = Prob
+        Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Raises a control's event through its protected On... method, as Windows does.</summary>
     Public Shared Sub Raise(ByVal Target As Object, ByVal EventName As String, ByVal e As EventArgs)
         Dim Method As MethodInfo = Target.GetType().GetMethod("On" & EventName, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic, Nothing, New Type() {e.GetType()}, Nothing)

@@ -21,15 +21,9 @@ Public Class TicketPrintTests
         Dim Printer As PrinterControl = Tab.PrintControl
         Assert.IsTrue(Form.mnuTicketPrint.Available)
 
-        For Each Play As String In {"1V", "2H", "3V"}
-            Tab.txtPlays.Text = Play
-            TestSupport.Raise(Tab.cmdListAdd, "Click", EventArgs.Empty)
-        Next
+        TestSupport.AddPlays(Tab, "1V", "2H", "3V")
         For Each Play As PlayItem In Tab.Plays
-            Play.txtPayout.Text = "250"
-            TestSupport.Raise(Play.txtPayout, "LostFocus", EventArgs.Empty)
-            Play.txtProbPc.Text = "60"
-            TestSupport.Raise(Play.txtProbPc, "LostFocus", EventArgs.Empty)
+            TestSupport.Price(Play, "250", "60")
         Next
         Tab.cboParlayBetSizes.SelectedIndex = 1
         Tab.txtFixedBetSize.Text = "111"
