@@ -228,6 +228,8 @@ Public Class OddsTests
     ''' A feed as PayoutOddsClass.SetPayoutOdds and LleCollectionClass.UpdateLleLists read it,
     ''' dated by Stamp: timestamp (EST), three status lines, card sections whose game lines are
     ''' data fields " *|* " pay entries, then the LLE lists. Game times are set in local time.
+    ''' Game 8 began yesterday, so it has started at any time of day (a start at today 00:00
+    ''' counts as not started during the minute 00:00, as the start time is kept to the minute).
     ''' </summary>
     Private Shared Function FeedText(ByVal Stamp As Date) As String
         Dim Day As Date = Stamp.Date
@@ -235,7 +237,7 @@ Public Class OddsTests
             Est(Stamp), "Odds for today's cards", "All cards open", "No late changes",
             "[Ontario Proline]",
             Game("7", "Nhl", "Toronto at Ottawa", Day.AddMinutes(23 * 60 + 59), "  7V ,250,45,0 |   7T ,330,25,0 |   7H ,180,54,0"),
-            Game("8", "Nba", "Boston at Miami", Day, "  8V ,200,55,0 |   8H ,190,45,0"),
+            Game("8", "Nba", "Boston at Miami", Day.AddHours(-1), "  8V ,200,55,0 |   8H ,190,45,0"),
             Game("9", "Nfl", "Dallas at Denver", Day.AddDays(1).AddHours(12), "  9V ,260,40,0 |   9V+,280,37,0 |   9H ,150,70,0"),
             Game("10", "Hks", "Matthews shots with Tavares", Day.AddDays(1).AddHours(19), " 10O ,180,60,0 |  10O - 11U ,300,40,0"),
             "[Ontario Props 123]",
