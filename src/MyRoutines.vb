@@ -349,9 +349,9 @@ Public Class MyRoutines
 
     Public Shared Sub Pause(ByVal Seconds As Integer)
         'pauses for 'Seconds' number of seconds
-        Dim Zeit As Single
-        Zeit = CSng(DateAndTime.Timer)
-        Do While DateAndTime.Timer < Zeit + Seconds
+        Dim Zeit As Double
+        Zeit = DateAndTime.Timer
+        Do While DateAndTime.Timer < Zeit + Seconds AndAlso DateAndTime.Timer >= Zeit
             ' DoEvents keeps the form repainting and handling input during the wait.
             System.Windows.Forms.Application.DoEvents()
         Loop

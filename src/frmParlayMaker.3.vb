@@ -39,9 +39,9 @@ Partial Public Class frmParlayMaker
     End Sub
 
     Private Sub Pause(ByVal Seconds As Integer)
-        Dim intStart As Single
+        Dim intStart As Double
         intStart = Microsoft.VisualBasic.Timer
-        Do While Microsoft.VisualBasic.Timer < intStart + Seconds
+        Do While Microsoft.VisualBasic.Timer < intStart + Seconds AndAlso Microsoft.VisualBasic.Timer >= intStart
             Application.DoEvents()
         Loop
     End Sub
