@@ -361,7 +361,7 @@ Public Class ParlaysCollection
 
         ' StreamWriter overwrites the file each time; Process.Start opens it with the application
         ' associated with .txt.
-        sp = System.Diagnostics.Process.Start(FileName)
+        sp = Process.Start(FileName)
 
     End Sub
 

@@ -35,11 +35,8 @@ Public Class HelpPrintTests
             If Item.Checked <> (Item Is Form.mnuOptionsPayout OrElse Item Is Form.mnuOptionsWinProb) Then Item.PerformClick()
         Next
 
-        ' Mono 6.8 writes the list, then fails to hand it to the desktop (mono/mono#19836).
-        Try
-            Form.mnuPrint.PerformClick()
-        Catch ex As ComponentModel.Win32Exception
-        End Try
+        IO.File.Delete(OpenedFile)
+        Form.mnuPrint.PerformClick()
 
         Dim Printed As String = MainPage.ProlinePlayerDirectory & "Proline_Parlays.txt"
         Dim Lines() As String = IO.File.ReadAllLines(Printed)
@@ -47,6 +44,37 @@ Public Class HelpPrintTests
         Assert.AreEqual("Parlays".PadRight(17) & Space(4) & " Payout" & Space(4) & "WinProb" & Space(4), Lines(1))
         Assert.AreEqual("  1V -  2V -  3V " & Space(4) & "   5.83" & Space(4) & "  21.60" & Space(4), Lines(2))
         Assert.AreEqual(3, Lines.Length)
+        Dim FullPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "IxvoTo", "Proline_Parlays.txt")
+        CollectionAssert.AreEqual({FullPath}, OpenedTargets(1))
     End Sub
+
+    <Test>
+    Public Sub HelpLinksReachTheDesktopOpener()
+        Dim Form As frmParlayMaker = TestSupport.LoadMainForm()
+        IO.File.Delete(OpenedFile)
+
+        Form.mnuWebSupport.PerformClick()
+        Form.mnuBugReport.PerformClick()
+        Form.mnuProlinePlayer.PerformClick()
+
+        CollectionAssert.AreEquivalent({"http://www.parlayhelp.example/Downloads/ParlayMaker/ProlineParlayMaker.htm", "mailto:support@parlayhelp.example", "http://www.parlayhelp.example/"}, OpenedTargets(3))
+    End Sub
+
+    ''' <summary>Where the desktop opener's stand-in (stubs/opener/xdg-open) writes each target it is given.</summary>
+    Private Shared ReadOnly OpenedFile As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "opened.txt")
+
+    ''' <summary>
+    ''' The targets that the opener was given, once Count of them are written: the opener runs
+    ''' apart from the program, so it is waited for, 10 seconds at most.
+    ''' </summary>
+    Private Shared Function OpenedTargets(ByVal Count As Integer) As String()
+        Dim Targets() As String = {}
+        For Wait As Integer = 1 To 100
+            If IO.File.Exists(OpenedFile) Then Targets = IO.File.ReadAllLines(OpenedFile)
+            If Targets.Length >= Count Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return Targets
+    End Function
 
 End Class
