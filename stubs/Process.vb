@@ -13,6 +13,7 @@ Public Class Process
         Opener.StartInfo.FileName = "xdg-open"
         Opener.StartInfo.Arguments = """" & fileName & """"
         Opener.StartInfo.UseShellExecute = False
+        ' Shadows hides the base's instance Start() too; it is reached through the base type.
         DirectCast(Opener, System.Diagnostics.Process).Start()
         Return Opener
     End Function
