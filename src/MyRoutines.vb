@@ -400,9 +400,9 @@ Public Class MyRoutines
         Return NumT / DenomT
     End Function
 
-    Public Shared Function SubsetsCovarianceFactor(ByVal SampleSize As Integer, ByVal SetSize As Integer, Optional ByVal SetsTotal As Integer = 0) As Integer
+    Public Shared Function SubsetsCovarianceFactor(ByVal SampleSize As Integer, ByVal SetSize As Integer, Optional ByVal SetsTotal As Integer = 0) As Single
         If SetsTotal = 0 Then SetsTotal = CInt(SubsetsTotalNumber(SampleSize, SetSize))
-        SubsetsCovarianceFactor = CInt(1 / (SetSize / SampleSize * SetsTotal))
+        SubsetsCovarianceFactor = 1 / (SetSize / SampleSize * SetsTotal)
     End Function
 
 

@@ -17,6 +17,7 @@ Public Class ParlayItem
     End Sub
 
     Sub New(ByRef Parent As ParlaysCollection, ByVal Description As String)
+        MyParent = Parent
         _Description = Description
 
         Dim MyAry() As String = Split(_Description, "-")

@@ -15,7 +15,7 @@ Public Class ParlaysCollection
     Public PointSpreadPayouts_withBox() As Single
 
 
-    Private iTotalWagersMade As Integer
+    Private iTotalWagersMade As Single
 
     Public Enum SortOptions
         StartTime
@@ -170,8 +170,6 @@ Public Class ParlaysCollection
         iTotalWagersMade = 0
         For Each MyParlay In Me
             MyParlay.BetSize = FinalBetSize(MyParlay.BetSizeExact)
-            ' iTotalWagersMade is an Integer, so each Single added here is rounded to a whole
-            ' number.
             iTotalWagersMade += MyParlay.BetSize
         Next
 
@@ -400,7 +398,7 @@ Public Class ParlaysCollection
         For Each MyParlay In Me
             Dim Line As String = ""
             If MyParent.ParlaysListView.PrintColumnDisplay.GameDate Then Line += Format(MyParlay.DateAndTime, "MM/dd ")
-            If MyParent.ParlaysListView.PrintColumnDisplay.GameTime Then Line += Format(MyParlay.DateAndTime, "HH:mm")
+            If MyParent.ParlaysListView.PrintColumnDisplay.GameTime Then Line += Format(MyParlay.DateAndTime, "HH:mm ")
             If MyParent.ParlaysListView.PrintColumnDisplay.GameDate Or MyParent.ParlaysListView.PrintColumnDisplay.GameTime Then Line += Space(2)
             Line += LSet(MyParlay.Description, ParlaysDescLength) & Space(4)
             If MyParent.ParlaysListView.PrintColumnDisplay.Box Then

@@ -181,7 +181,7 @@ Public Class ParlaysListView
         Dim newBetSize As String = diaEditBetSize.NewBetSize
         ' Entries that are not numeric or are below zero leave the bet sizes unchanged; a bet size
         ' of zero is accepted.
-        If Not IsNumeric(newBetSize) OrElse CInt(newBetSize) < 0 Then
+        If Not IsNumeric(newBetSize) OrElse CSng(newBetSize) < 0 Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If

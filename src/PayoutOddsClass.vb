@@ -254,11 +254,12 @@ Public Class PayoutOddsClass
                 If WorkingList.LotteryType = "PointSpread" Then GameDescription &= " (" & SplitKey & ")"
                 If WorkingList.LotteryType = "Totals" Then GameDescription &= " (" & ProlineTeams & ")"
 
-                Dim SubtractionBets As Boolean : Dim PlusItemExists As Boolean
-                Dim SixOnlyOn As Boolean : Dim SevenOnlyOn As Boolean
+                Dim SubtractionBets As Boolean = False : Dim PlusItemExists As Boolean = False
+                Dim SixOnlyOn As Boolean = False : Dim SevenOnlyOn As Boolean = False
                 Try
                     ' The flags are read in this order: SubtractionBets, PlusItemExists,
-                    ' SevenOnlyOn, SixOnlyOn. Any conversion failure is ignored.
+                    ' SevenOnlyOn, SixOnlyOn. Any conversion failure is ignored, and the flags not
+                    ' read stay False.
                     Dim FlagsArray() As String = Split(PropsFlags, ",", 4)
 
                     SubtractionBets = CBool(FlagsArray(0))

@@ -15,6 +15,7 @@ Public Class InternetDownload
     Private vEncoding As String
 
     Public Function TransferData(ByVal Url As String, Optional ByVal Method As String = "GET", Optional ByVal FormData As String = "") As String
+        sWebPage = "" : sErrorDescription = "" : bTransferError = False
         If Method = "GET" Then
             DownloadUsingInternetRequest(Url)
         Else
@@ -97,7 +98,7 @@ Public Class InternetDownload
 
             VarResponse = DirectCast(VarRequest.GetResponse(), System.Net.HttpWebResponse)
             Dim receiveStream As IO.Stream = VarResponse.GetResponseStream()
-            Dim ReadStream As New IO.StreamReader(receiveStream, System.Text.Encoding.Default)
+            Dim ReadStream As New IO.StreamReader(receiveStream, If(vEncoding = "", System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(vEncoding)))
 
             sWebPage = ReadStream.ReadToEnd()
             If VarResponse.Cookies.Count > 0 Then myCookieCollection = VarResponse.Cookies
@@ -140,7 +141,7 @@ Public Class InternetDownload
 
 
             Dim receiveStream As System.IO.Stream = VarResponse.GetResponseStream()
-            Dim ReadStream As New System.IO.StreamReader(receiveStream, System.Text.Encoding.ASCII)
+            Dim ReadStream As New System.IO.StreamReader(receiveStream, If(vEncoding = "", System.Text.Encoding.Default, System.Text.Encoding.GetEncoding(vEncoding)))
             sWebPage = ReadStream.ReadToEnd()
 
         Catch ex As Exception

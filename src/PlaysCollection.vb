@@ -470,9 +470,10 @@ Public Class PlaysCollection
                     End If
                 End If
 
+                Dim CountBefore As Integer = Count
                 Add(Play.Description)
-
-                ' Add appends, so the new play is expected to be the last item.
+                ' Add appends, so the new play is the last item; a play it refuses adds nothing.
+                If Count = CountBefore Then Continue For
                 Dim NewPlay As PlayItem = Item(Count - 1)
                 'Set key if starts today and option is set in settings
                 If My.Settings.GplSetTodayAsKey Then

@@ -438,6 +438,7 @@ Public Class PrinterControl
             Try
                 PrintDocument1.Print()
             Catch ex As Exception
+                k = 0
                 MessageBox.Show("An unexpected error was encountered in printing", _
                                 "Print Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -466,7 +467,8 @@ Public Class PrinterControl
         ' print season variable points to the last array position to print
         k += 1
         ' k lives outside this handler because each page is a separate PrintPage call. It goes
-        ' back to 0 after the last page so the next job starts with its first page.
+        ' back to 0 after the last page, or when a job fails, so the next job starts with its
+        ' first page.
         If k = TicketsToPrintList.Length Then
             e.HasMorePages = False
             k = 0

@@ -18,7 +18,7 @@ Public Class PrintersAlignment
         NewPrinter.Province = Province
         NewPrinter.Lottery = Lottery
         ' Contains and Add go by Key, which is complete only once the three fields above are set.
-        If Me.Contains(NewPrinter) Then Exit Sub
+        If Me.Contains(NewPrinter.Key) Then Exit Sub
         MyBase.Add(NewPrinter)
     End Sub
     Public Overloads Sub Add(ByVal Printer As String, ByVal Province As String, ByVal Lottery As String, ByVal MoveDown As String, ByVal MoveRight As String)
@@ -27,7 +27,7 @@ Public Class PrintersAlignment
         NewPrinter.PrinterName = Printer
         NewPrinter.Province = Province
         NewPrinter.Lottery = Lottery
-        If Me.Contains(NewPrinter) Then Me.Remove(NewPrinter.Key)
+        If Me.Contains(NewPrinter.Key) Then Me.Remove(NewPrinter.Key)
         NewPrinter.MoveDown = MoveDown
         NewPrinter.MoveRight = MoveRight
         MyBase.Add(NewPrinter)

@@ -214,7 +214,7 @@ Public Class ProlineClass
     End Sub
 
     Private Sub SetDefaultsForAccessLevel()
-        If grpPlayItems.Visible AndAlso UserAccessLevel = AccessLevels.Basic Then
+        If grpBoxGames.Visible AndAlso UserAccessLevel = AccessLevels.Basic Then
             grpBoxGames.Visible = False
             grpPlayItems.Height += 35
         End If
@@ -256,9 +256,11 @@ Public Class ProlineClass
 
         ' The version line is skipped and never checked.
         ReadLine = Reader.ReadLine 'version number
-        ReadUserSettings(Reader)
-
-        Reader.Close()
+        Try
+            ReadUserSettings(Reader)
+        Finally
+            Reader.Close()
+        End Try
     End Sub
 
     Public Sub WriteDefaultSettingsFile()
@@ -614,133 +616,137 @@ Public Class ProlineClass
 
     Public Sub OpenPlaysFile(ByVal FileToOpen As String)
         Dim Reader As New StreamReader(FileToOpen)
-        Dim ReadLine As String
+        Try
+            Dim ReadLine As String
 
-        Dim DateOfFile As String = Reader.ReadLine
-        Dim VersionNumberString As String = Reader.ReadLine   'version number
-        ' These locals shadow the fields of the same name. The file's province, type and program
-        ' only advance the reader; they never change this panel.
-        Dim vProvince As String = Reader.ReadLine().Trim
-        Dim vLotteryType As String = Reader.ReadLine().Trim
-        Dim vProgramNumber As String = Reader.ReadLine().Trim
+            Dim DateOfFile As String = Reader.ReadLine
+            Dim VersionNumberString As String = Reader.ReadLine   'version number
+            ' These locals shadow the fields of the same name. The file's province, type and program
+            ' only advance the reader; they never change this panel.
+            Dim vProvince As String = Reader.ReadLine().Trim
+            Dim vLotteryType As String = Reader.ReadLine().Trim
+            Dim vProgramNumber As String = Reader.ReadLine().Trim
 
-        'make this compatible soon as later versions are made
-        If VersionNumberString < "1.5.3.0" Then
-            Reader.Close()
+            'make this compatible soon as later versions are made
+            If New Version(VersionNumberString) < New Version("1.5.3.0") Then
+                Reader.Close()
 
-        Else
-            'load in each item on the play list from the file
-            Dim DateOfFileEst As Date = Date.ParseExact(DateOfFile, "MM-dd-yyyy", System.Globalization.CultureInfo.CurrentCulture)
+            Else
+                'load in each item on the play list from the file
+                Dim DateOfFileEst As Date = Date.ParseExact(DateOfFile, "MM-dd-yyyy", System.Globalization.CultureInfo.CurrentCulture)
 
-            ' These six lines are the five blanks plus the USER SETTINGS marker.
-            Reader.ReadLine()  'reserved
-            Reader.ReadLine()  'reserved
-            Reader.ReadLine()  'reserved
-            Reader.ReadLine()  'reserved
-            Reader.ReadLine()  'reserved
-            Reader.ReadLine()  'reserved
+                ' These six lines are the five blanks plus the USER SETTINGS marker.
+                Reader.ReadLine()  'reserved
+                Reader.ReadLine()  'reserved
+                Reader.ReadLine()  'reserved
+                Reader.ReadLine()  'reserved
+                Reader.ReadLine()  'reserved
+                Reader.ReadLine()  'reserved
 
-            ReadUserSettings(Reader)
+                ReadUserSettings(Reader)
 
-            ' This is the DATE SETTINGS marker line.
-            Reader.ReadLine()  'reserved
+                ' This is the DATE SETTINGS marker line.
+                Reader.ReadLine()  'reserved
 
-            ReadLine = Reader.ReadLine
-            If IsDate(ReadLine) Then dtStartTime.Value = Date.ParseExact(ReadLine, "MM-dd-yyyy HH:mm", System.Globalization.CultureInfo.CurrentCulture)
-            ' A start time already past is moved up to now, and then the seconds are dropped. For
-            ' example, a saved 13:00 opened at 14:05:37 becomes 14:05:00.
-            If dtStartTime.Value < Now() Then
-                dtStartTime.Value = Now()
-            End If
-            dtStartTime.Value = dtStartTime.Value.AddSeconds(-dtStartTime.Value.Second)
-
-            txtBoxedGame.Text = Reader.ReadLine  'boxing game price
-
-            ' These eleven reads are the ten blanks plus the PLAY LIST marker.
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-            Reader.ReadLine()
-
-            'load each item on the play list
-            Do
                 ReadLine = Reader.ReadLine
-
-                ' A VB string compared with Nothing is also equal to "", so a blank line ends the
-                ' play list as well as end of file.
-                If ReadLine = Nothing Then
-                    Exit Do
-                ElseIf ReadLine = "PARLAY LIST" Then
-                    Exit Do
+                If IsDate(ReadLine) Then dtStartTime.Value = Date.ParseExact(ReadLine, "MM-dd-yyyy HH:mm", System.Globalization.CultureInfo.CurrentCulture)
+                ' A start time already past is moved up to now, and then the seconds are dropped. For
+                ' example, a saved 13:00 opened at 14:05:37 becomes 14:05:00.
+                If dtStartTime.Value < Now() Then
+                    dtStartTime.Value = Now()
                 End If
+                dtStartTime.Value = dtStartTime.Value.AddSeconds(-dtStartTime.Value.Second)
 
-                ' Fields are split on every comma with no quoting, so a description containing a
-                ' comma shifts all later fields.
-                Dim tmpStr() As String = ReadLine.Split(",")
-                Plays.Add(tmpStr(0))
-                ' The item just added is taken as the last one in Plays.
-                Dim newPlay As PlayItem = Plays(Plays.Count - 1)
+                txtBoxedGame.Text = Reader.ReadLine  'boxing game price
 
-                newPlay.PayoutOdds_AsString = tmpStr(1)
-                newPlay.WinProb_AsString = tmpStr(2)
-                newPlay.Status = CInt(tmpStr(3))
-                newPlay.BetSizeAdjust_AsString = tmpStr(4).Trim
-                newPlay.Locked = CBool(tmpStr(5))
-                newPlay.SetWinExpect()
+                ' These eleven reads are the ten blanks plus the PLAY LIST marker.
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
+                Reader.ReadLine()
 
-            Loop
+                'load each item on the play list
+                Do
+                    ReadLine = Reader.ReadLine
 
-            'load each item into the parlay list
-            Do
-                ReadLine = Reader.ReadLine
-
-                If ReadLine = Nothing Then
-                    Exit Do
-                End If
-
-                Dim tmpStr() As String = ReadLine.Split(",")
-
-                'add each parlay item to the parlay list
-                Dim NewParlayItem As New ParlayItem(Parlays, tmpStr(0))
-                With NewParlayItem
-                    .Payout = CSng(tmpStr(1))
-                    .PayoutAverage = CSng(tmpStr(2))
-                    .WinProb = CSng(tmpStr(3))
-                    If .WinProb > 0 AndAlso .PayoutAverage > 0 Then
-                        ' Edge is recomputed rather than stored, e.g. payout 2.5 with win
-                        ' probability 0.45 gives (1.125 - 1) * 100 = 12.5. It is left unset when
-                        ' either value is zero or less.
-                        .Edge = (.PayoutAverage * .WinProb - 1) * 100
+                    ' A VB string compared with Nothing is also equal to "", so a blank line ends the
+                    ' play list as well as end of file.
+                    If ReadLine = Nothing Then
+                        Exit Do
+                    ElseIf ReadLine = "PARLAY LIST" Then
+                        Exit Do
                     End If
-                    .BetSize = CSng(tmpStr(4))
-                    .BetSizeAdjust = CSng(tmpStr(5))
-                    .PossiblePushCount = CInt(tmpStr(6))
-                    .BoxAdditionalGame = CBool(tmpStr(7))
-                    .DateAndTime = Date.ParseExact(tmpStr(8), "MM-dd-yyyy HH:mm", System.Globalization.CultureInfo.CurrentCulture)
+
+                    ' Fields are split on every comma with no quoting, so a description containing a
+                    ' comma shifts all later fields.
+                    Dim tmpStr() As String = ReadLine.Split(",")
+                    Plays.Add(tmpStr(0))
+                    ' The item just added is taken as the last one in Plays.
+                    Dim newPlay As PlayItem = Plays(Plays.Count - 1)
+
+                    newPlay.PayoutOdds_AsString = tmpStr(1)
+                    newPlay.WinProb_AsString = tmpStr(2)
+                    newPlay.Status = CInt(tmpStr(3))
+                    newPlay.BetSizeAdjust_AsString = tmpStr(4).Trim
+                    newPlay.Locked = CBool(tmpStr(5))
+                    newPlay.SetWinExpect()
+
+                Loop
+
+                'load each item into the parlay list
+                Do
+                    ReadLine = Reader.ReadLine
+
+                    If ReadLine = Nothing Then
+                        Exit Do
+                    End If
+
+                    Dim tmpStr() As String = ReadLine.Split(",")
+
+                    'add each parlay item to the parlay list
+                    Dim NewParlayItem As New ParlayItem(Parlays, tmpStr(0))
+                    With NewParlayItem
+                        .Payout = CSng(tmpStr(1))
+                        .PayoutAverage = CSng(tmpStr(2))
+                        .WinProb = CSng(tmpStr(3))
+                        If .WinProb > 0 AndAlso .PayoutAverage > 0 Then
+                            ' Edge is recomputed rather than stored, e.g. payout 2.5 with win
+                            ' probability 0.45 gives (1.125 - 1) * 100 = 12.5. It is left unset when
+                            ' either value is zero or less.
+                            .Edge = (.PayoutAverage * .WinProb - 1) * 100
+                        End If
+                        .BetSize = CSng(tmpStr(4))
+                        .BetSizeAdjust = CSng(tmpStr(5))
+                        .PossiblePushCount = CInt(tmpStr(6))
+                        .BoxAdditionalGame = CBool(tmpStr(7))
+                        .DateAndTime = Date.ParseExact(tmpStr(8), "MM-dd-yyyy HH:mm", System.Globalization.CultureInfo.CurrentCulture)
 
 
-                End With
+                    End With
 
-                Parlays.Add(NewParlayItem)
-            Loop
+                    Parlays.Add(NewParlayItem)
+                Loop
 
+                Reader.Close()
+
+                ' This reverses the save naming, e.g. "Ontario_Proline.set" gives the requested name
+                ' "Ontario Proline".
+                TabName = Path.GetFileNameWithoutExtension(FileToOpen).Replace("_", " ")
+                Parlays.SetAppearanceItems(Plays)
+                RefreshPlaysPanel()
+                ParlaysListView.RefreshPanel()
+
+            End If
+        Finally
             Reader.Close()
-
-            ' This reverses the save naming, e.g. "Ontario_Proline.set" gives the requested name
-            ' "Ontario Proline".
-            TabName = Path.GetFileNameWithoutExtension(FileToOpen).Replace("_", " ")
-            Parlays.SetAppearanceItems(Plays)
-            RefreshPlaysPanel()
-            ParlaysListView.RefreshPanel()
-
-        End If
+        End Try
 
     End Sub
 

@@ -70,7 +70,7 @@ Public Class TicketPrint
             Dim BetSize As Integer = PrintableBetSize(Parlays.Parlays(l))
             ' Skips this parlay and tries the next. SkipCount caps this at one pass over the list,
             ' after which it prints anyway.
-            If LotPrinted + BetSize = LotSize - 1 And SkipCount < Parlays.Count Then
+            If CashLotPrinted + BetSize = CashLotSize - 1 And SkipCount < Parlays.Count Then
                 SkipCount += 1
                 ' May pass Count. The range check at the top of the loop wraps it to 1.
                 l += 1
@@ -137,7 +137,7 @@ Public Class TicketPrint
                 ' z = 1 marks the tens digit and z = 2 the units digit.
                 For z = 1 To 2
                     Dim p = ProlinePrint.GetGameNumberPosition(ProgramNumber, z, xs)
-                    If Not IsNothing(p) Then TicketAlignment.Add(p)
+                    If Not p.IsEmpty Then TicketAlignment.Add(p)
                 Next
                 TicketAlignment.Add(ProlinePrint.GetPlayTypePosition(PlayType, xs))
             Else

@@ -18,14 +18,18 @@ Partial Public Class frmParlayMaker
         ' The play file starts with five header lines: date, version, province, lotto type and
         ' program number.
         Dim FileReader As New IO.StreamReader(OpenFileDialog.FileName)
-        Dim FileDate As String = FileReader.ReadLine
-        Dim FileVersion As String = FileReader.ReadLine
-        Dim Province As String = FileReader.ReadLine.Trim
-        Dim LottoType As String = FileReader.ReadLine.Trim
-        Dim ProgramNumber As String = FileReader.ReadLine.Trim
-        FileReader.Close()
+        Dim FileDate, FileVersion, Province, LottoType, ProgramNumber As String
+        Try
+            FileDate = FileReader.ReadLine
+            FileVersion = FileReader.ReadLine
+            Province = FileReader.ReadLine.Trim
+            LottoType = FileReader.ReadLine.Trim
+            ProgramNumber = FileReader.ReadLine.Trim
+        Finally
+            FileReader.Close()
+        End Try
 
-        If FileVersion < "1.6.0.4" Then Return
+        If New Version(FileVersion) < New Version("1.6.0.4") Then Return
 
         Dim Parsed_FileDate As Date = Date.ParseExact(FileDate, "MM-dd-yyyy", System.Globalization.CultureInfo.CurrentCulture)
         ' Files dated before today's Eastern-time date are not opened. A file dated today or later

@@ -162,7 +162,7 @@ Partial Public Class frmParlayMaker
             CurrentVersion = My.Application.Info.Version.ToString
             ' The What's New screen shows once per new version, and the version is then recorded
             ' so it does not show again.
-            If CurrentVersion > My.Settings.LastVersionRun Then '15APR09
+            If New Version(CurrentVersion) > New Version(My.Settings.LastVersionRun) Then '15APR09
                 Me.Show()
                 mnuWhatsNew_Click(Nothing, Nothing) '11MAR09
                 My.Settings.LastVersionRun = CurrentVersion
@@ -383,7 +383,8 @@ Partial Public Class frmParlayMaker
         Next
 
         ' Every optional size is hidden first, and the branches below show only the sizes each
-        ' lottery allows.
+        ' lottery allows. Size 2 is shown unless the lottery is Props.
+        mnuParlaySize2.Visible = True
         mnuParlaySize1.Visible = False
         mnuParlaySize7.Visible = False
         mnuParlaySize8.Visible = False
@@ -395,6 +396,7 @@ Partial Public Class frmParlayMaker
         ' Atlantic is tested before lottery type, so Atlantic tabs of any type get sizes 7 and 8.
         If oProlineClass.Province = "Atlantic" Then
             mnuAllowSideTotalMix.Visible = True '24NOV09
+            mnuAllowSideTotalMix.Checked = Me.ProlineClass.AllowSideTotalMix
             mnuParlaySize7.Visible = True '2NOV09
             mnuParlaySize8.Visible = True
         ElseIf oProlineClass.LotteryType = "Proline" Then

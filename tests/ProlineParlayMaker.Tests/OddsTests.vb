@@ -173,6 +173,36 @@ Public Class OddsTests
         Assert.AreEqual("Program running in basic mode only", Form.ProlineClass.staStatusReport.Text)
     End Sub
 
+    <Test>
+    Public Sub AGameWithoutFlagsKeepsItsOutcomesOpen()
+        ' Game 7's flags close its outcomes; game 9 after it sends none.
+        Dim Form As frmParlayMaker = RegisteredForm()
+        IO.File.WriteAllText(MainPage.PayoutOddsFile, String.Join(vbCrLf, {Est(Now), "", "", "", "[Ontario Proline]",
+            Game("7", "Nhl", "Toronto at Ottawa", Today.AddDays(1), "  7V ,250,45,0", "True,False,False,False"),
+            Game("9", "Nfl", "Dallas at Denver", Today.AddDays(1), "  9V ,260,40,0", "")}))
+        Form.DownloadOddsFromFile()
+
+        Assert.AreEqual("OTB", MainPage.ProlinePayoutOdds("Ontario Proline")("  7V ").Status)
+        Assert.AreEqual("", MainPage.ProlinePayoutOdds("Ontario Proline")("  9V ").Status)
+    End Sub
+
+    <Test>
+    Public Sub GeneratePlayListSkipsOutcomesTheTabCannotTake()
+        ' Western Proline has no plus outcomes: 5V+ is refused and the list stays empty.
+        TestSupport.LoadMainForm()
+        Global.ProlineParlayMaker.My.MySettings.Default.DefaultProvince = "Western"
+        Dim Form As frmParlayMaker = TestSupport.LoadMainForm(KeepSettings:=True)
+        MainPage.UserAccessLevel = MainPage.AccessLevels.Registered
+        IO.File.WriteAllText(MainPage.PayoutOddsFile, String.Join(vbCrLf, {Est(Now), "", "", "", "[Western Proline]",
+            Game("5", "Nhl", "Toronto at Ottawa", Today.AddDays(1), "  5V+,280,45,0")}))
+        Form.DownloadOddsFromFile()
+
+        Dim Seen As List(Of String) = TestSupport.Dialogs(Sub() TestSupport.Raise(Form.ProlineClass.cmdGeneratePlayList, "Click", EventArgs.Empty))
+
+        Assert.AreEqual({"  5V+ is not a valid play description"}, Seen)
+        Assert.AreEqual(0, Form.ProlineClass.Plays.Count)
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>The main window after Load, with the test standing in for the licence check.</summary>
@@ -247,8 +277,8 @@ Public Class OddsTests
         Return String.Join(vbCrLf, Lines)
     End Function
 
-    Private Shared Function Game(ByVal Number As String, ByVal Sport As String, ByVal Teams As String, ByVal Start As Date, ByVal Pays As String) As String
-        Return String.Join(" | ", {Number, Sport, Teams, Est(Start), Number, "0", Number, "", "False,False,False,False"}) & " *|* " & Pays
+    Private Shared Function Game(ByVal Number As String, ByVal Sport As String, ByVal Teams As String, ByVal Start As Date, ByVal Pays As String, Optional ByVal Flags As String = "False,False,False,False") As String
+        Return String.Join(" | ", {Number, Sport, Teams, Est(Start), Number, "0", Number, "", Flags}) & " *|* " & Pays
     End Function
 
     Private Shared Function Est(ByVal LocalTime As Date) As String

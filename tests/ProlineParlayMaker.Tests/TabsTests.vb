@@ -66,6 +66,8 @@ Public Class TabsTests
 
         Form.TabControl.SelectedIndex = 4
         Assert.AreEqual("Proline Parlay Maker  [HKY PointSpread  Western]", Form.Text)
+        ' Props tabs hide the 2-play size; the tab after them shows it again.
+        Assert.IsTrue(Form.mnuParlaySize2.Available)
         Assert.AreEqual("Hky", Form.ProlineClass.ProgramNumber)
 
         Dim Seen As List(Of String) = TestSupport.Dialogs(Sub() Form.mnuRenameTab.PerformClick(),
@@ -187,10 +189,13 @@ Public Class TabsTests
         TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
         Assert.AreEqual(2, Form.TabControl.TabPages.Count)
 
+        ' Versions compare part by part: 1.10 is later than 1.6.
         Lines(0) = Today
+        Lines(1) = "1.10.0.0"
         IO.File.WriteAllLines(Path, Lines)
         TestSupport.Dialogs(Sub() Form.mnuOpen.PerformClick(), FileDialogAnswer(Path))
         Assert.AreEqual("OLG Ontario Proline|OLG Ontario Proline (2)|Kept", PageNames(Form))
+        Assert.AreEqual(" 12V ", Form.colProlineClasses(3).Plays(0).PlayDescription)
     End Sub
 
     <Test>

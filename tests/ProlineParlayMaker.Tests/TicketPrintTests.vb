@@ -83,6 +83,18 @@ Public Class TicketPrintTests
         Assert.AreEqual(29, Queue.TotalWagered)
     End Sub
 
+    <Test>
+    Public Sub AZeroDigitOfAGameNumberGetsNoMark()
+        ' Bet, then per leg a mark for each non-zero digit and one for the play type: game 7 has
+        ' no tens digit and game 10 no units digit.
+        Dim Queue As New PrinterParlayClass
+        Queue.Add("  7V - 10H - 23T ", 2.5, 2)
+        Dim Marks As Drawing.RectangleF() = NewTicketPrint(Queue, 0, 0).PrintParlays()(0)
+
+        Assert.AreEqual(8, Marks.Length)
+        Assert.IsFalse(Array.Exists(Marks, Function(Mark) Mark.IsEmpty))
+    End Sub
+
     ''' <summary>A ticket printer for the start tab (Ontario Proline), set up as Print Tickets does.</summary>
     Private Shared Function NewTicketPrint(ByVal Queue As PrinterParlayClass, ByVal LotSize As Integer, ByVal CashLotSize As Integer) As TicketPrint
         Dim Printer As New TicketPrint(TestSupport.LoadMainForm().ProlineClass, Queue)
