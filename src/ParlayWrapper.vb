@@ -37,13 +37,13 @@ Public Class ParlayItemGame
 End Class
 
 Public Class ParlayItemCombo
-    Private vGameDescription As String
-    Public Sub New(GameDescription As String)
-        vGameDescription = GameDescription
+    Private vDescription As String
+    Public Sub New(Description As String)
+        vDescription = Description
     End Sub
     Public ReadOnly Property Description As String
         Get
-            Return vGameDescription
+            Return vDescription
         End Get
     End Property
     Public Property Payout As Single = 1

@@ -432,7 +432,7 @@ Public Class ParlaysCollection
 
 
     Public Function ParlaySummaryReport() As String
-        Dim TotalWagers, PayoutMaybe, I, OptionsFound As Integer
+        Dim TotalWagers, LegCount, I, OptionsFound As Integer
         Dim ExpectedWin As Single
         Dim AI As AppearanceItem
         Dim S As String
@@ -482,13 +482,13 @@ Public Class ParlaysCollection
         OptionsFound = 0
         ' Only sizes 2 to 12 are printed, and the total line appears only when more than one size
         ' is present.
-        For PayoutMaybe = 2 To 12
-            If ParlayCountByLegs(PayoutMaybe) > 0 Then
-                S += RSet(PayoutMaybe, 2) & " Tms " & RSet(ParlayCountByLegs(PayoutMaybe), 4) & RSet("$" & BetSizeByLegs(PayoutMaybe), 8) & ControlChars.NewLine
+        For LegCount = 2 To 12
+            If ParlayCountByLegs(LegCount) > 0 Then
+                S += RSet(LegCount, 2) & " Tms " & RSet(ParlayCountByLegs(LegCount), 4) & RSet("$" & BetSizeByLegs(LegCount), 8) & ControlChars.NewLine
                 OptionsFound += 1
             End If
 
-        Next PayoutMaybe
+        Next LegCount
         If OptionsFound > 1 Then
             S += "Total " & RSet(Me.Count, 5) & RSet("$" & TotalWagers, 8) & ControlChars.NewLine
         End If

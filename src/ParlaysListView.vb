@@ -144,20 +144,20 @@ Public Class ParlaysListView
     End Sub
 
     Private Sub lvParlays_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvParlays.ColumnClick
-        Dim MyPlayList As ParlaysCollection = MyParent.Parlays
+        Dim MyParlayList As ParlaysCollection = MyParent.Parlays
         Dim header As String
 
         ' Determine which column header has been clicked.
         header = lvParlays.Columns(e.Column).Text
 
         ' Sort the parlays by the clicked column
-        MyPlayList.Sort(header)
+        MyParlayList.Sort(header)
 
         ' Update the list view
         RefreshPanel()
     End Sub
 
-    Private Sub mnuDeleteParlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuParlayListDelete.Click
+    Private Sub mnuParlayListDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuParlayListDelete.Click
         ' Keys are taken from the description shown in the first column. The rows stay in place
         ' until RefreshPanel rebuilds them.
         For Each item As ListViewItem In lvParlays.SelectedItems

@@ -179,7 +179,7 @@ Public Class PayoutOddsClass
 
     Public Sub SetPayoutOdds(PayoutData As String)
         Dim UpdateDateLctn = 0
-        Dim vMenuItem As PayoutOddsItem
+        Dim PayoutItem As PayoutOddsItem
         Dim TabArray As String()
         Dim WorkingList As PayoutOddsList = Nothing
         Dim Tabs() As String = Split(PayoutData, vbNewLine)
@@ -276,55 +276,55 @@ Public Class PayoutOddsClass
                     ' Outcomes are keyed by the first pay field, so reloading a file updates
                     ' existing items in place instead of duplicating them.
                     If WorkingList.Contains(TabArray(0)) Then
-                        vMenuItem = WorkingList.Item(TabArray(0))
+                        PayoutItem = WorkingList.Item(TabArray(0))
                     Else
-                        vMenuItem = New PayoutOddsItem(TabArray(0))
-                        WorkingList.Add(vMenuItem)
+                        PayoutItem = New PayoutOddsItem(TabArray(0))
+                        WorkingList.Add(PayoutItem)
                     End If
-                    vMenuItem.DateAndTime = GameDateAndTime
-                    vMenuItem.Sport = GameSport
+                    PayoutItem.DateAndTime = GameDateAndTime
+                    PayoutItem.Sport = GameSport
                     If WorkingList.LotteryType = "Proline" _
                         AndAlso (PayString.Contains("O") Or PayString.Contains("U")) _
                         AndAlso ProlineTeams <> "" Then ' TOTALS CODING
-                        vMenuItem.Teams = GameDescription & " (" & ProlineTeams & ")"
+                        PayoutItem.Teams = GameDescription & " (" & ProlineTeams & ")"
                     Else
-                        vMenuItem.Teams = GameDescription
+                        PayoutItem.Teams = GameDescription
                     End If
-                    vMenuItem.ParentGame = GameParentID
+                    PayoutItem.ParentGame = GameParentID
                     ' The status is cleared first, so an outcome marked OTB by an earlier load
                     ' becomes available again unless a flag below applies.
-                    vMenuItem.Status = "" ' empty string indicates availability before checking below
+                    PayoutItem.Status = "" ' empty string indicates availability before checking below
 
                     ' SubtractionBets closes every outcome on the game. On Proline,
                     ' PlusItemExists closes all but over/under outcomes and SevenOnlyOn closes
                     ' the over/under ones, so both flags together close everything.
                     If SubtractionBets Then
-                        vMenuItem.Status = "OTB"
+                        PayoutItem.Status = "OTB"
                     Else
-                        If SixOnlyOn And WorkingList.LotteryType = "PointSpread" Then vMenuItem.Status = "OTB"
-                        If SevenOnlyOn And WorkingList.LotteryType = "Totals" Then vMenuItem.Status = "OTB"
+                        If SixOnlyOn And WorkingList.LotteryType = "PointSpread" Then PayoutItem.Status = "OTB"
+                        If SevenOnlyOn And WorkingList.LotteryType = "Totals" Then PayoutItem.Status = "OTB"
                         If PlusItemExists And WorkingList.LotteryType = "Proline" Then
-                            If Not (vMenuItem.Description.Contains("O") Or vMenuItem.Description.Contains("U")) Then
-                                vMenuItem.Status = "OTB"
+                            If Not (PayoutItem.Description.Contains("O") Or PayoutItem.Description.Contains("U")) Then
+                                PayoutItem.Status = "OTB"
                             End If
                         End If
                         If SevenOnlyOn And WorkingList.LotteryType = "Proline" Then
-                            If vMenuItem.Description.Contains("O") Or vMenuItem.Description.Contains("U") Then
-                                vMenuItem.Status = "OTB"
+                            If PayoutItem.Description.Contains("O") Or PayoutItem.Description.Contains("U") Then
+                                PayoutItem.Status = "OTB"
                             End If
                         End If
                     End If
 
                     ' Each pay entry needs at least two comma-separated fields here, and four
                     ' when probabilities are set.
-                    vMenuItem.PayoutOdds = TabArray(1).Trim
+                    PayoutItem.PayoutOdds = TabArray(1).Trim
                     Dim SpreadPayout As Single = 0
-                    If WorkingList.PayoutPricesFixed Then vMenuItem.DefaultPointSpreadOdds = MainPage.Provinces(WorkingList.Province).DefaultPointSpreadPayout(vMenuItem.Sport)
+                    If WorkingList.PayoutPricesFixed Then PayoutItem.DefaultPointSpreadOdds = MainPage.Provinces(WorkingList.Province).DefaultPointSpreadPayout(PayoutItem.Sport)
                     ' In basic mode only odds, status and game details are stored.
                     ' SetProbabilities is not called.
                     If MainPage.UserAccessLevel = MainPage.AccessLevels.Basic Then Continue For
 
-                    vMenuItem.SetProbabilities(TabArray(2).Trim, TabArray(3).Trim)
+                    PayoutItem.SetProbabilities(TabArray(2).Trim, TabArray(3).Trim)
 
                 Next
 

@@ -541,7 +541,7 @@ Public Class PlayItem
 
     End Sub
 
-    Private Sub mnuStatusLock_Click(sender As Object, e As System.EventArgs) Handles mnuLock.Click
+    Private Sub mnuLock_Click(sender As Object, e As System.EventArgs) Handles mnuLock.Click
 
         ' The Locked setter changes only the text colour of the payout and probability boxes.
         Locked = Not Locked

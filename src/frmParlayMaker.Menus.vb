@@ -59,7 +59,7 @@ Partial Public Class frmParlayMaker
         CreateNewTab(My.Settings.DefaultProvince, "Proline")
     End Sub
 
-    Private Sub mnuAddTabAtlProline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddTabWestProps.Click, mnuAddTabOntProps_0.Click
+    Private Sub mnuAddTabProps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddTabWestProps.Click, mnuAddTabOntProps_0.Click
         Dim MenuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         ' Tag holds province and lotto type, comma separated.
         Dim parts() As String = Split(MenuItem.Tag, ",")
@@ -280,7 +280,7 @@ Partial Public Class frmParlayMaker
     ''' Downloads today's payout odds with one retry, stores the text in PayoutOddsFile, and
     ''' refreshes every tab. It also runs from AutoOddsUpdate, so sender and e may be Nothing.
     ''' </summary>
-    Public Sub mnuDownloadOddsNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadOdds.Click
+    Public Sub mnuDownloadOdds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadOdds.Click
         ' The timer is off for the whole run so it can't start another download.
         ' ResetAutoUpdateTimer turns it back on at the end.
         timerAutoOddsUpdate.Enabled = False
@@ -403,11 +403,11 @@ Partial Public Class frmParlayMaker
 
     Public Sub AutoOddsUpdate()
         ' If auto download is unchecked, the timer stays off, because only
-        ' mnuDownloadOddsNew_Click turns it back on.
+        ' mnuDownloadOdds_Click turns it back on.
         timerAutoOddsUpdate.Enabled = False
         Me.Cursor = Cursors.WaitCursor
 
-        If mnuAutoDownloadOdds.Checked Then mnuDownloadOddsNew_Click(Nothing, Nothing)
+        If mnuAutoDownloadOdds.Checked Then mnuDownloadOdds_Click(Nothing, Nothing)
 
         Me.Cursor = Cursors.Default
     End Sub

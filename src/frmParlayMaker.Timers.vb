@@ -6,7 +6,7 @@ Partial Public Class frmParlayMaker
 
 #Region "Odds download and GUI failure settings"
 
-    Private i As Color '' used to hold color changes in Status Strip while downloading web materials
+    Private StatusFlashColor As Color '' used to hold color changes in Status Strip while downloading web materials
 
 #End Region
 
@@ -30,11 +30,11 @@ Partial Public Class frmParlayMaker
 
     Private Sub timerFlashStatusPanel_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerFlashStatusPanel.Tick
         If ProlineClass.staStatusReport.BackColor = Color.NavajoWhite Then
-            i = Color.Linen
+            StatusFlashColor = Color.Linen
         Else
-            i = Color.NavajoWhite
+            StatusFlashColor = Color.NavajoWhite
         End If
-        ProlineClass.staStatusReport.BackColor = i
+        ProlineClass.staStatusReport.BackColor = StatusFlashColor
         ProlineClass.StatusStrip.Refresh()
     End Sub
 

@@ -174,7 +174,7 @@ Partial Public Class frmParlayMaker
                 ' Odds are fetched again only when the stored payout odds are more than 15 minutes
                 ' old in EST time.
                 If (MyTime.TimeNow.EST - MainPage.ProlinePayoutOdds.LastUpdateEST).TotalMinutes > 15 Then  '29AUG2011
-                    mnuDownloadOddsNew_Click(Nothing, Nothing)
+                    mnuDownloadOdds_Click(Nothing, Nothing)
                 End If
             End If
 
@@ -355,7 +355,7 @@ Partial Public Class frmParlayMaker
         End Get
     End Property
 
-    Private Sub TabControl_TabIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
+    Private Sub TabControl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
         If colProlineClasses.Count > 0 Then
             If TabControl.SelectedIndex >= 0 Then
                 TabIndexChange(TabControl.SelectedIndex)
