@@ -63,7 +63,6 @@ Public Class ParlayItem
             If Index = 0 OrElse Index > FillerCount Then Return Key
 
             Dim x As String = Key
-            Dim FillerItem As String = colFillerItems(Index)
             x = Replace(x, "-" & colFillerItems(Index), "")
             ' The second replace covers a filler at the start of the Key, where no dash
             ' precedes it.

@@ -350,7 +350,6 @@ Public Class ParlaysCollection
     Public Sub PrintParlayList()
         Dim FileName As String
         Dim sw As System.IO.StreamWriter
-        Dim sp As Process
 
         FileName = MainPage.ProlinePlayerDirectory & vLotteryType & "_Parlays.txt"
         sw = New System.IO.StreamWriter(FileName)
@@ -359,7 +358,7 @@ Public Class ParlaysCollection
 
         ' StreamWriter overwrites the file each time; Process.Start opens it with the application
         ' associated with .txt.
-        sp = Process.Start(FileName)
+        Process.Start(FileName)
 
     End Sub
 
@@ -691,7 +690,7 @@ Public Class ParlaysCollection
             Do While intCollectionItem < Me.Count
                 ' Only one item is removed at a time.  The items after it move down one place,
                 ' so the same index is checked again without being incremented.
-                _item = CType(Item(intCollectionItem), ParlayItem)
+                _item = Item(intCollectionItem)
                 If _item.Count = intParlaySize AndAlso _item.FillerCount > 0 Then
                     For intFillerItem = 1 To _item.FillerCount
                         ' If same filler item is also a game for the same collection item then remove this item

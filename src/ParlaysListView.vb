@@ -104,11 +104,9 @@ Public Class ParlaysListView
     End Sub
 
     Public Sub ResetListViewColumns()
-        Dim ColumnsDisplay As ParlayListColumnSettings = PanelColumnsDisplay
-
         lvParlays.Columns.Clear()
         lvParlays.Columns.Add("Parlays", 128, HorizontalAlignment.Center)
-        With ColumnsDisplay
+        With PanelColumnsDisplay
             If .Box Then lvParlays.Columns.Add("Box", .Box_width, HorizontalAlignment.Center)
             If .Payout Then lvParlays.Columns.Add("Payout", .Payout_width, HorizontalAlignment.Center)
             If .PayAverage Then lvParlays.Columns.Add("PayAvg", .PayAverage_width, HorizontalAlignment.Center)

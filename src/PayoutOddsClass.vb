@@ -218,8 +218,7 @@ Public Class PayoutOddsClass
                 ' A matching LleList is created under the same key, so both collections hold
                 ' one entry per card seen.
                 If Not MainPage.LLECollection.Contains(ListKey) Then ' Adds the key if it isn't found, and uses that as the reference
-                    Dim CNList As LleList = New LleList(ListKey)
-                    MainPage.LLECollection.Add(CNList)
+                    MainPage.LLECollection.Add(New LleList(ListKey))
                 End If
 
             Else ' s is a new game line to process
@@ -318,7 +317,6 @@ Public Class PayoutOddsClass
                     ' Each pay entry needs at least two comma-separated fields here, and four
                     ' when probabilities are set.
                     PayoutItem.PayoutOdds = TabArray(1).Trim
-                    Dim SpreadPayout As Single = 0
                     If WorkingList.PayoutPricesFixed Then PayoutItem.DefaultPointSpreadOdds = MainPage.Provinces(WorkingList.Province).DefaultPointSpreadPayout(PayoutItem.Sport)
                     ' In basic mode only odds, status and game details are stored.
                     ' SetProbabilities is not called.

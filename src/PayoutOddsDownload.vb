@@ -104,8 +104,7 @@ Public Class InternetDownload
             If VarResponse.Cookies.Count > 0 Then myCookieCollection = VarResponse.Cookies
 
             Dim myCollection As Net.WebHeaderCollection = VarResponse.Headers()
-            Dim cookieValues As String = myCollection.Item("Set-Cookie")
-            CookieHeaderValues = cookieValues
+            CookieHeaderValues = myCollection.Item("Set-Cookie")
 
             sRespondingUri = VarRequest.Address.ToString()
             sRedirectLocation = (myCollection.Item("Location"))
@@ -282,8 +281,7 @@ Public Class LleCollectionClass
             If Mid(LleLine, 1, 1) = "[" Then
                 Dim SectionKey = MyRoutines.PartBetween(LleLine, "[", "]")
                 If Not Me.Contains(SectionKey) Then
-                    Dim y = New LleList(SectionKey)
-                    Me.Add(y)
+                    Me.Add(New LleList(SectionKey))
                 End If
                 x = Me.Item(SectionKey)
             Else

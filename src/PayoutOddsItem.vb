@@ -36,7 +36,6 @@ Public Class PayoutOddsItem
         Dim fWinProb As Single = CSng(WinProbability), fPushProb As Single = 0
         ' A missing or non-numeric push probability counts as zero.
         If IsNumeric(PushProbability) Then fPushProb = CSng(PushProbability)
-        Dim fLossProb As Single = 100 - fWinProb - fPushProb 'subtract push probability
         Dim fPayoutOdds As Single
         If IsNumeric(PayoutOdds) AndAlso CSng(PayoutOdds) > 0 Then
             ' For example, "91" becomes 0.91.

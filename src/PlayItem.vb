@@ -85,8 +85,7 @@ Public Class PlayItem
                 ' is exactly one more than the first.
                 If oGames(0).GameNumber = oGames(1).GameNumber - 1 Then
                     '1st and 2nd play are sequential
-                    Dim fNew As Font = New Font("Microsoft Sans Serif", 7, FontStyle.Bold)
-                    lblPlayDescription.Font = fNew
+                    lblPlayDescription.Font = New Font("Microsoft Sans Serif", 7, FontStyle.Bold)
                     lblPlayDescription.Left = 5
                     ' This shifts the smaller 7pt font down two pixels so it lines up with the 9pt
                     ' text it replaces.
@@ -103,8 +102,7 @@ Public Class PlayItem
 
                 Else
                     ' if not sequential, then 2nd and 3rd must be
-                    Dim fNew As Font = New Font("Microsoft Sans Serif", 7, FontStyle.Bold)
-                    lblPlayDescription2.Font = fNew
+                    lblPlayDescription2.Font = New Font("Microsoft Sans Serif", 7, FontStyle.Bold)
                     lblPlayDescription2.Left = 5
                     lblPlayDescription2.Top += 2
                     gName = PlayDataArray(1).Trim & "-" & PlayDataArray(2).Trim

@@ -305,7 +305,6 @@ Public Class PrinterControl
                                 Try
                                     Parlays_ToPrinter.Add(ParlayObject.Description & BoxGameV, PrintPayout, ParlayObject.BetSize)
                                 Catch ex As Exception
-                                    Dim ErrMessage As String = ex.Message
                                 End Try
                             Else
                                 ' add "missing match number added to BOTH sections of ticket"

@@ -70,15 +70,13 @@ Public Class ProlineClass
         ' rather than "Ontario Proline ".
         Dim PayoutId As String = (vProvince & " " & vLotteryType & " " & vProgramNumber).Trim
         If Not ProlinePayoutOdds.Contains(PayoutId) Then
-            Dim NewPayoutOddsList As New PayoutOddsList(PayoutId)
-            ProlinePayoutOdds.Add(NewPayoutOddsList)
+            ProlinePayoutOdds.Add(New PayoutOddsList(PayoutId))
         End If
         ' Panels with the same province, type and program share one payout list and one LLE list.
         MyPayoutList = ProlinePayoutOdds(PayoutId)
 
         If Not LLECollection.Contains(PayoutId) Then
-            Dim NewLleList As New LleList(PayoutId)
-            LLECollection.Add(NewLleList)
+            LLECollection.Add(New LleList(PayoutId))
         End If
         MyLleList = LLECollection(PayoutId)
 
@@ -252,10 +250,9 @@ Public Class ProlineClass
 
     Private Sub ReadDefaultSettingsFile()
         Dim Reader As New StreamReader(vDefaultSettingsFile)
-        Dim ReadLine As String
 
         ' The version line is skipped and never checked.
-        ReadLine = Reader.ReadLine 'version number
+        Reader.ReadLine() 'version number
         Try
             ReadUserSettings(Reader)
         Finally
@@ -402,8 +399,7 @@ Public Class ProlineClass
 
 
         'parlay maker settings
-        Dim tmpStr = Reader.ReadLine
-        Dim tmpArray2() As String = Split(tmpStr, ",")
+        Dim tmpArray2() As String = Split(Reader.ReadLine, ",")
         ' Loading starts at index 1 to match the unused index 0.
         For i = 1 To ParlaySizeByPlays.Length - 1    'the result at 0 index is never stored. Should be always false
             ' A saved list shorter than the current array leaves the remaining sizes at their

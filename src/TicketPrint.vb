@@ -103,17 +103,13 @@ Public Class TicketPrint
                 RaiseEvent PrintStatusUpdate(LotPrinted, CashLotPrinted, TicketsPrinted, WagersPrinted, Parlays.Count, Parlays.TotalWagered)
             End If
         Loop
-        Dim ParlayCoding() As Object
         ' Each element is the RectangleF array for one ticket, in print order.
-        ParlayCoding = TicketListArray.ToArray
-        Return ParlayCoding
+        Return TicketListArray.ToArray
     End Function
     Private Function PrintThisParlay(ByRef Parlay As PrinterParlayItem) As RectangleF()
         'CODE TO PRINT 1 PARLAY
         Dim Bet As Integer = PrintableBetSize(Parlay)
-        Dim Alignment As RectangleF()
-        Alignment = PrintThisTicket(Parlay, Bet)
-        Return Alignment
+        Return PrintThisTicket(Parlay, Bet)
     End Function
     ''' <summary>
     ''' Marks go in this order: bet size, then parlay size for Ontario PointSpread, then each leg.
@@ -144,8 +140,7 @@ Public Class TicketPrint
                 TicketAlignment.Add(ProlinePrint.GetPlayPosition(ProgramNumber, PlayType, BlockNumber))
             End If
         Next
-        Dim ArrayedPositions As RectangleF() = TicketAlignment.ToArray
-        Return ArrayedPositions
+        Return TicketAlignment.ToArray
     End Function
     ''' <summary>
     ''' Bet for the next ticket of this parlay, taken from its remaining BetSize.
@@ -272,13 +267,10 @@ Friend Class TicketPrintPositions
         ' Here the vertical adjustment moves X and the horizontal moves Y, the reverse of the
         ' other position methods.
         Dim Position As RectangleF
-        Dim BoxNum As Integer
         Dim RowNum As Integer
         If ProgramNumber < 7 Then
-            BoxNum = 0
             RowNum = ProgramNumber - 1
         Else
-            BoxNum = 1
             RowNum = ProgramNumber - 7
         End If
         Dim XCoord As Single = 33.5 + (RowNum * -6.4)
@@ -304,7 +296,7 @@ Friend Class TicketPrintPositions
                 YCoordRowOffsetNumber = 14
         End Select
         Dim Position As RectangleF
-        Dim XCoord As Single = BetSize_XCoord + (YCoordRowOffsetNumber * 5)
+        Dim XCoord As Single = BetSize_XCoord + (YCoordRowOffsetNumber * BetSize_RowOffset)
         Dim YCoord As Single = BetSize_YCoord
         XCoord += sHorizAdjust
         YCoord -= sVerticalAdjust

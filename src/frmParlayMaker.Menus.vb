@@ -236,15 +236,15 @@ Partial Public Class frmParlayMaker
     End Sub
 
     Private Sub mnuIxvoTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProlinePlayer.Click
-        Dim funNormalWebSite As Process = Process.Start("http://www.parlayhelp.example/")
+        Process.Start("http://www.parlayhelp.example/")
     End Sub
 
     Private Sub mnuWebSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebSupport.Click
-        Dim funNormalWebSite As Process = Process.Start("http://www.parlayhelp.example/Downloads/ParlayMaker/ProlineParlayMaker.htm")
+        Process.Start("http://www.parlayhelp.example/Downloads/ParlayMaker/ProlineParlayMaker.htm")
     End Sub
 
     Private Sub mnuBugReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBugReport.Click
-        Dim funSecureWebSite As Process = Process.Start("mailto:support@parlayhelp.example")
+        Process.Start("mailto:support@parlayhelp.example")
     End Sub
 
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
@@ -334,7 +334,6 @@ Partial Public Class frmParlayMaker
                 DownloadedText = My.Computer.FileSystem.ReadAllText(DownloadFile)
             Catch ex As Exception
                 ErrorMessage = "Download from ixvoto failed"
-                Dim RedownloadError As String = ex.Message
             Finally
                 If IO.File.Exists(DownloadFile) Then IO.File.Delete(DownloadFile)
             End Try

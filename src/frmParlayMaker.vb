@@ -343,9 +343,7 @@ Partial Public Class frmParlayMaker
     Sub TabNameChanged(ByVal OldTabName As String, ByVal NewTabName As String) Handles oProlineClass.TabNameChanged
 
         If MainPage.TabNamesInUse.Contains(OldTabName) Then MainPage.TabNamesInUse.Remove(OldTabName)
-        Dim SelectedTab As TabPage
-        SelectedTab = TabControl.SelectedTab
-        SelectedTab.Text = NewTabName
+        TabControl.SelectedTab.Text = NewTabName
         MainPage.TabNamesInUse.Add(NewTabName, NewTabName)
     End Sub
 
