@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9, the LLE list: parlays typed into a tab's LLE box, removed, cleared, and kept in
+''' The LLE list: parlays typed into a tab's LLE box, removed, cleared, and kept in
 ''' LleList.txt from one start to the next.
 ''' </summary>
 <TestFixture>

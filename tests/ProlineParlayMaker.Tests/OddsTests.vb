@@ -1,5 +1,5 @@
 ''' <summary>
-''' Payout odds (jobs 10 and 11): the odds feed is stubs/oddsfeed/server.py on a free loopback
+''' Payout odds: the odds feed is stubs/oddsfeed/server.py on a free loopback
 ''' port, reached as the http proxy, as the program reaches www.oddsfeed.example.
 ''' </summary>
 <TestFixture>
@@ -23,7 +23,7 @@ Public Class OddsTests
         FreshOdds()
     End Sub
 
-    ' ---- one test per job ----
+    ' ---- the download and the odds file ----
 
     <Test>
     Public Sub DownloadOddsStoresTheFeedAndRefreshesTheTab()
@@ -126,7 +126,7 @@ Public Class OddsTests
         CollectionAssert.AreEquivalent({"  7H ", "  7V ", "  9H ", "  9V ", " 10O "}, Descriptions(Form.ProlineClass.Plays))
     End Sub
 
-    ' ---- the rules the jobs rest on ----
+    ' ---- the rules they rest on ----
 
     <Test>
     Public Sub OddsNotDatedTodayAreNotUsed()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 3 to 7: Make Parlay List, editing the list, the summary, Copy and the list display
+''' Parlays: Make Parlay List, editing the list, the summary, Copy and the list display
 ''' options, each run from the main window; then the rules of parlay choice and bet sizes.
 ''' </summary>
 <TestFixture>
@@ -149,7 +149,7 @@ Public Class ParlaysTests
         Assert.IsFalse(Form.mnuLdoBox.Available)
     End Sub
 
-    ' ---- The rules the jobs rest on ----
+    ' ---- The rules of parlay choice and bet sizes ----
 
     <Test>
     Public Sub ParlaySizesLinkedPlaysAndSideTotalMixChooseTheParlays()

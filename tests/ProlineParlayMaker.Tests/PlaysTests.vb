@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 2, Plays: text typed into a tab and added, the play rows' status menu and X button,
+''' Plays: text typed into a tab and added, the play rows' status menu and X button,
 ''' Clear, Refresh and the play sorts; then the rules that turn typed text into plays.
 ''' </summary>
 <TestFixture>

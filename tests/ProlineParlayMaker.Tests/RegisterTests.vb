@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 12, Register: Help > Register opens RegisterForm, whose name and password go to the
+''' Register: Help > Register opens RegisterForm, whose name and password go to the
 ''' licence check. Here the check answers Basic, so every name is refused.
 ''' </summary>
 <TestFixture>

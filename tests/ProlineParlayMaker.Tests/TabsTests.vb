@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 8, tabs: the File menu's new-tab items, close, close others, rename, the title, Save As and
+''' Tabs: the File menu's new-tab items, close, close others, rename, the title, Save As and
 ''' Open of a plays file, and the tabs, plays and options kept from one start to the next.
 ''' </summary>
 <TestFixture>
